@@ -2,6 +2,7 @@ namespace AxPCIGPIBAXLib
 {
     using System;
     using System.ComponentModel;
+    using System.Reflection;
     using System.Windows.Forms;
 
     /// <summary>
@@ -525,6 +526,32 @@ namespace AxPCIGPIBAXLib
             }
             catch (System.Exception)
             {
+            }
+        }
+        
+        /// <summary>
+        /// Where AxHost cannot create the ActiveX control (no COM), the class carrying this CLSID
+        /// in the assembly PCIGPIBAX beside the program is created instead, and its events reach the
+        /// multicaster through its managed event interface (Mono can't make the connection point,
+        /// and a ConnectionPointCookie whose constructor failed still throws when finalized); the
+        /// host then has no window of its own.
+        /// </summary>
+        protected override void CreateHandle()
+        {
+            try
+            {
+                base.CreateHandle();
+            }
+            catch (NotSupportedException)
+            {
+                if (this.ocx == null)
+                {
+                    Guid clsid = new Guid(((AxHost.ClsidAttribute)Attribute.GetCustomAttribute(typeof(AxPCIGPIBAX), typeof(AxHost.ClsidAttribute))).Value);
+                    Type control = Array.Find(Assembly.Load("PCIGPIBAX").GetTypes(), t => t.GUID == clsid);
+                    this.ocx = (PCIGPIBAXLib._DPCIGPIBAX)Activator.CreateInstance(control);
+                    this.eventMulticaster = new AxPCIGPIBAXEventMulticaster(this);
+                    ((PCIGPIBAXLib._DPCIGPIBAXEvents_Event)this.ocx).OnEventMsg += this.eventMulticaster.OnEventMsg;
+                }
             }
         }
         

@@ -27,7 +27,7 @@ namespace AxPCIGPIBAXLib
 		/// </summary>
 		public virtual void OnEventMsg( short wParam, short lParam)
 		{
-			PCIGPIBAXLib._DPCIGPIBAXEvents_OnEventMsgEvent e = new PCIGPIBAXLib._DPCIGPIBAXEvents_OnEventMsgEvent(wParam, lParam );
+			_DPCIGPIBAXEvents_OnEventMsgEvent e = new _DPCIGPIBAXEvents_OnEventMsgEvent(wParam, lParam );
 			// The control is passed as sender, so handlers see it rather than this multicaster.
 			parent.RaiseOnOnEventMsg( parent, e);
 		}

@@ -60,6 +60,8 @@ namespace PCIGPIBAXLib
 	[Guid("0D609E86-4C65-4EC6-9DF1-335683F4531D")]
 	public class PCIGPIBAXClass : _DPCIGPIBAX, PCIGPIBAX, _DPCIGPIBAXEvents_Event
 	{
+		public virtual extern event _DPCIGPIBAXEvents_OnEventMsgEventHandler OnEventMsg;
+
 		/// <summary>
 		/// Each DispId must match the control's dispatch table; the number, not the method name,
 		/// selects the native member, so reordering or renumbering breaks calls.

@@ -1,0 +1,71 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs a program's form against the board stand-in: a bus file of the test's own, the call log,
+''' and the message boxes a click opens (closed and their texts kept).
+''' </summary>
+Public Class Bench
+    Implements IDisposable
+
+    Private ReadOnly busPath As String = Path.GetTempFileName()
+    Private ReadOnly logPath As String = Path.GetTempFileName()
+    Public ReadOnly Form As Object
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <param name="formType">the form's full name and its program's assembly, e.g. "Project.R6552, Project"</param>
+    ''' <param name="bus">bus file lines, fields separated by "|" for readability</param>
+    Public Sub New(ByVal formType As String, ByVal ParamArray bus As String())
+        Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
+        File.WriteAllLines(busPath, bus.Select(Function(line) line.Replace("|", vbTab)))
+        Environment.SetEnvironmentVariable("GPIB_BUS", busPath)
+        Environment.SetEnvironmentVariable("GPIB_LOG", logPath)
+        Form = Activator.CreateInstance(Type.GetType(formType, True), True)
+        Run(Sub() Form.Show())
+    End Sub
+
+    ''' <summary>The calls that reached the bus since the last look.</summary>
+    Public Function Log() As String()
+        Dim lines As String() = File.ReadAllLines(logPath)
+        File.WriteAllText(logPath, "")
+        Return lines
+    End Function
+
+    Public Sub Click(ByVal button As Button)
+        Run(Sub() button.PerformClick())
+    End Sub
+
+    ''' <summary>Does the action, closing each message box it opens, then lets posted events run.</summary>
+    Public Sub Run(ByVal action As Action)
+        Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler closer.Tick, AddressOf CloseMessageBoxes
+            closer.Start()
+            action()
+            For i As Integer = 1 To 5
+                Application.DoEvents()
+                Thread.Sleep(20)
+            Next
+            closer.Stop()
+        End Using
+    End Sub
+
+    Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If box.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                box.Close()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Run(Sub() Form.Dispose())
+        File.Delete(busPath)
+        File.Delete(logPath)
+    End Sub
+End Class
