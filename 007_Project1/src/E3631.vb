@@ -28,11 +28,11 @@ Friend Class E3631
 			Exit Function
 		End If
 		
-		If (MsgReadBuf(1) = "0" & MsgReadBuf(2)) = "," Then
+		If Mid(MsgReadBuf(0), 2, 2) = "0," Then
 			ErrorCheck = 0
 		Else 
 			
-			MsgBox(MsgReadBuf, MsgBoxStyle.OkOnly, "E3631Aエラーメッセージ")
+			MsgBox(MsgReadBuf(0), MsgBoxStyle.OkOnly, "E3631Aエラーメッセージ")
 			ErrorCheck = -3
 		End If
 	End Function

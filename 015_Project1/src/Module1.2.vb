@@ -16,6 +16,8 @@ Public Structure POINTAPI
     ''' <summary>
     ''' Milliseconds since boot; as Integer it turns negative after about 24.9 days.
     ''' </summary>
-    Public Declare Function GetTickCount Lib "kernel32" () As Integer
+    Public Function GetTickCount() As Integer
+        Return Environment.TickCount
+    End Function
     
 End Module

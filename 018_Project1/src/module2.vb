@@ -8,6 +8,8 @@ Module module2
     End Structure
     Public DataLen As Integer
     Public DataBuf1() As Short
+    Public DataBuf2() As Short
+    Public Const NO_ERROR As Short = 0
     Public yoff As Single 'from tek
     Public ymult As Single
     Public yzero As Single

@@ -10,5 +10,10 @@ Namespace My
         Public Sub New()
             MyBase.New()
         End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.Project1.Infiniium
+        End Sub
     End Class
 End Namespace
