@@ -103,7 +103,7 @@ namespace PCIGPIBAX
         private string Reply(int adrs)
         {
             string command;
-            if (lastCommand.TryGetValue(adrs, out command)) return Next(adrs, command);
+            if (lastCommand.TryGetValue(adrs, out command) && bus[adrs].ContainsKey(command)) return Next(adrs, command);
             return bus[adrs].ContainsKey("*") ? Next(adrs, "*") : null;
         }
 
@@ -202,7 +202,7 @@ namespace PCIGPIBAX
             if (n >= 0)
             {
                 talker = n.Value;
-                if (bus[talker].ContainsKey((buf ?? "").Trim())) lastCommand[talker] = buf.Trim();
+                lastCommand[talker] = (buf ?? "").Trim();
                 count = (buf ?? "").Length;
             }
             PostSrq();

@@ -40,16 +40,23 @@ Public Class Bench
         Run(Sub() button.PerformClick())
     End Sub
 
+    ''' <summary>Lets the form's timers and posted events run for a while.</summary>
+    Public Sub Wait(ByVal milliseconds As Integer)
+        Run(Sub()
+            End Sub, milliseconds)
+    End Sub
+
     ''' <summary>Does the action, closing each message box it opens, then lets posted events run.</summary>
-    Public Sub Run(ByVal action As Action)
+    Public Sub Run(ByVal action As Action, Optional ByVal milliseconds As Integer = 100)
         Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
             AddHandler closer.Tick, AddressOf CloseMessageBoxes
             closer.Start()
             action()
-            For i As Integer = 1 To 5
+            Dim until As Date = Now.AddMilliseconds(milliseconds)
+            Do
                 Application.DoEvents()
-                Thread.Sleep(20)
-            Next
+                Thread.Sleep(10)
+            Loop While Now < until
             closer.Stop()
         End Using
     End Sub
