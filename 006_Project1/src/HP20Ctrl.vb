@@ -435,11 +435,13 @@ ErrExit1:
 		LabParam3.Text = "正弦波     " & Str(SinFreq) & " Hz     " & Str(SinMag) & " VPP"
 		
 		If OutWaveNo = 0 Then
+			LabOutWaveType.Text = "FSK波形出力中"
 			LabParam4.Text = "ホップ周波数"
 			LabParam6.Text = Str(FSK_Freq) & " Hz"
 			LabParam7.Text = "シフト速度"
 			LabParam9.Text = Str(FSK_INT_RATE) & " Hz"
 		Else
+			LabOutWaveType.Text = "バースト波形出力中"
 			LabParam4.Text = "バーストカウント"
 			LabParam6.Text = Str(BM_NCYC) & " CYC"
 			LabParam7.Text = "バースト速度"
