@@ -3,10 +3,7 @@ Public Class SC7201Tests
     Private Const Counter As String = "4|G0|FA   +1.2345678E+06  "
 
     Private Function Initialised(ByVal ParamArray bus As String()) As Bench
-        Dim bench As New Bench(SC7201, bus)
-        bench.Click(bench.Form.INIT)
-        Settings(bench)
-        Return bench
+        Return New Bench(SC7201, bus).Initialised("INIT")
     End Function
 
     ''' <summary>What was sent since the last look, polling left out.</summary>

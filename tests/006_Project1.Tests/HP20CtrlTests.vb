@@ -5,9 +5,7 @@ Public Class HP20CtrlTests
     Private Function Initialised(ByVal wave As String, ByVal ParamArray bus As String()) As Bench
         Dim bench As New Bench(HP20Ctrl, bus)
         bench.Form.CBOutWave.Text = wave
-        bench.Click(bench.Form.ComdInit)
-        bench.Log()
-        Return bench
+        Return bench.Initialised("ComdInit")
     End Function
 
     Private Shared Function Writes(ByVal bench As Bench) As String()

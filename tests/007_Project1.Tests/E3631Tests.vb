@@ -3,10 +3,7 @@ Public Class E3631Tests
     Private Const NoError As String = "5|SYST:ERR?|+0,""No error"""
 
     Private Function Initialised(ByVal ParamArray bus As String()) As Bench
-        Dim bench As New Bench(E3631, bus)
-        bench.Click(bench.Form.IDB_GPINIT)
-        bench.Log()
-        Return bench
+        Return New Bench(E3631, bus).Initialised("IDB_GPINIT")
     End Function
 
     <Fact>

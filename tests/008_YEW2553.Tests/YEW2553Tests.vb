@@ -3,10 +3,7 @@ Public Class YEW2553Tests
     Private Const Source As String = "4|*IDN?|YEW2553"
 
     Private Function Initialised() As Bench
-        Dim bench As New Bench(YEW2553, Source)
-        bench.Click(bench.Form.GpibClear)
-        bench.Log()
-        Return bench
+        Return New Bench(YEW2553, Source).Initialised("GpibClear")
     End Function
 
     <Fact>

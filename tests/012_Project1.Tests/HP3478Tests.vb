@@ -5,10 +5,7 @@ Public Class HP3478Tests
     Private Shared ReadOnly Meter As String() = {"3|SPOLL|65", "3|SPOLL|1", "3|*|+1.23456E+0"}
 
     Private Function Initialised(ByVal ParamArray bus As String()) As Bench
-        Dim bench As New Bench(HP3478, bus)
-        bench.Click(bench.Form.INIT)
-        bench.Log()
-        Return bench
+        Return New Bench(HP3478, bus).Initialised("INIT")
     End Function
 
     <Fact>

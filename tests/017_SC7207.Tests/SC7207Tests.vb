@@ -3,10 +3,7 @@ Public Class SC7207Tests
     Private Shared ReadOnly Counter As String() = {"7|:FUNC?|PER", "7|:GATE:TIME?|+1E+0", "7|MEAS? XNOW|+1.234567E+3", "7|*TST?|0", "7|*TST?|1"}
 
     Private Function Initialised(ByVal ParamArray bus As String()) As Bench
-        Dim bench As New Bench(SC7207, bus)
-        bench.Click(bench.Form.GpibClear)
-        bench.Log()
-        Return bench
+        Return New Bench(SC7207, bus).Initialised("GpibClear")
     End Function
 
     <Fact>

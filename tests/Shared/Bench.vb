@@ -40,6 +40,13 @@ Public Class Bench
         Run(Sub() button.PerformClick())
     End Sub
 
+    ''' <summary>Clicks the form's initialise button, named, and forgets the calls it made.</summary>
+    Public Function Initialised(ByVal button As String) As Bench
+        Click(CallByName(Form, button, CallType.Get))
+        Log()
+        Return Me
+    End Function
+
     ''' <summary>Lets the form's timers and posted events run for a while.</summary>
     Public Sub Wait(ByVal milliseconds As Integer)
         Run(Sub()
