@@ -47,6 +47,21 @@ Public Class Bench
         Return Me
     End Function
 
+    ''' <summary>Clicks the button and accepts the file dialog it opens, with the name the program offers.</summary>
+    Public Sub ClickAndAccept(ByVal button As Button, ByVal dialog As FileDialog)
+        Dim accept As Button = CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button)
+        Using answer As New System.Windows.Forms.Timer With {.Interval = 50}
+            AddHandler answer.Tick, Sub()
+                                        If Application.OpenForms.Cast(Of Form)().Any(Function(open) open.GetType().Name = "DialogForm") Then
+                                            answer.Stop()
+                                            accept.PerformClick()
+                                        End If
+                                    End Sub
+            answer.Start()
+            Click(button)
+        End Using
+    End Sub
+
     ''' <summary>Lets the form's timers and posted events run for a while.</summary>
     Public Sub Wait(ByVal milliseconds As Integer)
         Run(Sub()
