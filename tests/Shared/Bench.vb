@@ -17,6 +17,8 @@ Public Class Bench
     Private ReadOnly logPath As String = Path.GetTempFileName()
     Public ReadOnly Form As Object
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>The program's own modal forms that were shown, then closed.</summary>
+    Public ReadOnly Dialogs As New List(Of Form)
 
     ''' <param name="formType">the form's full name and its program's assembly, e.g. "Project.R6552, Project"</param>
     ''' <param name="bus">bus file lines, fields separated by "|" for readability</param>
@@ -68,10 +70,10 @@ Public Class Bench
             End Sub, milliseconds)
     End Sub
 
-    ''' <summary>Does the action, closing each message box it opens, then lets posted events run.</summary>
+    ''' <summary>Does the action, closing each message box and modal form it opens, then lets posted events run.</summary>
     Public Sub Run(ByVal action As Action, Optional ByVal milliseconds As Integer = 100)
         Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler closer.Tick, AddressOf CloseMessageBoxes
+            AddHandler closer.Tick, AddressOf CloseModalForms
             closer.Start()
             action()
             Dim until As Date = Now.AddMilliseconds(milliseconds)
@@ -83,10 +85,13 @@ Public Class Bench
         End Using
     End Sub
 
-    Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CloseModalForms(ByVal sender As Object, ByVal e As EventArgs)
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If box.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                box.Close()
+            ElseIf box.Modal And box IsNot Form And box.GetType().Name <> "DialogForm" Then
+                Dialogs.Add(box)
                 box.Close()
             End If
         Next
