@@ -77,7 +77,7 @@ quit:
 		PCIGPIBAX.gpren()
 		
 		'ｸﾘｱｰ
-		ErCode = PCIGPIBAX.gpclr("10") ' GPIBアドレスをクリア
+		ErCode = PCIGPIBAX.gpclr(GpAdrsBuf) ' GPIBアドレスをクリア
 		If ErCode <> 0 Then
 			MsgBox("PCIGPIBAX.gpclr() error: " & Str(ErCode), MsgBoxStyle.OKOnly, "初期化")
 			GoTo Quit
@@ -418,6 +418,7 @@ quit:
 		' The bounds run from 0 to DataLen + 1, so the array holds the DataLen + 1 values read
 		' next.
 		ReDim DataBuf1(DataLen + 1) 'DataLen + 1で初期化
+		ReDim DataBuf2(DataLen + 1)
 		ErCode = PCIGPIBAX.gptfrins(DataLen + 1, DataBuf1(0)) '; 速2500bytes + "CrLf" = 2502bytes
 		If (ErCode <> 0) And (ErCode <> 24) Then
 			IDS_WAVESTATUS.Text = "PCIGPIBAX.gptfrins() error: " & Str(ErCode)
