@@ -413,16 +413,14 @@ Friend Class Infiniium
 
         ' 同じファイル名がある場合に警告を表示
         CommonDialog1Save.OverwritePrompt = True
+        '// ファイルフィルタで表示する文字列
+        ' ファイルの種類
+        CommonDialog1Save.Filter = "csv files(*.csv)|*.csv|All files (*.*)|*.*"
         If CommonDialog1Save.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
         
-        '// ファイルフィルタで表示する文字列
-        ' ファイルの種類
-        CommonDialog1Save.Filter = "csv files(*.csv)|*.csv|All files (*.*)|*.*"
-        '// ダイアログボックスを表示
         ' ファイル名取得
-        CommonDialog1Save.ShowDialog()
         FileName = CommonDialog1Save.FileName
         
         '------------------------------------------------------

@@ -119,7 +119,7 @@ Public Class MainFormTests
             Using bench = Initialised(Meter)
                 bench.Form.IDE_NUM.Text = "2"
                 MeasureUntilStopped(bench)
-                bench.ClickAndAccept(bench.Form.IDB_SAVE, bench.Form.CommonDialog1Save)
+                bench.ClickAndAnswer(bench.Form.IDB_SAVE, bench.Form.CommonDialog1Save, True)
                 Dim name As String = Format(CInt(Month(Today) & Day(Today)), "000#") & ".csv"
                 Assert.Equal(Path.Combine(folder, name), bench.Form.CommonDialog1Save.FileName)
                 Assert.Equal({"01,+1.0000E+3", "02,+1.0002E+3"}, File.ReadAllLines(Path.Combine(folder, name)))

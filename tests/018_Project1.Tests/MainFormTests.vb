@@ -90,7 +90,7 @@ Public Class MainFormTests
     Public Sub CsvSaveWritesTimeAndVoltPerPoint()
         Using bench = Initialised(Scope)
             bench.Click(bench.Form.IDB_WAVE)
-            bench.ClickAndAccept(bench.Form.IDB_CSVSAVE, bench.Form.CommonDialog1Save)
+            bench.ClickAndAnswer(bench.Form.IDB_CSVSAVE, bench.Form.CommonDialog1Save, True)
             Dim saved As String = bench.Form.CommonDialog1Save.FileName
             Try
                 Assert.Equal({"Time,Volt", "0.00E+00,6.40E-01", "4.00E-04,1.28E+00", "8.00E-04,-6.40E-01", "1.20E-03,-5.12E+00"}, File.ReadAllLines(saved))

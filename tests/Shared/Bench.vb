@@ -49,20 +49,25 @@ Public Class Bench
         Return Me
     End Function
 
-    ''' <summary>Clicks the button and accepts the file dialog it opens, with the name the program offers.</summary>
-    Public Sub ClickAndAccept(ByVal button As Button, ByVal dialog As FileDialog)
-        Dim accept As Button = CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button)
+    ''' <summary>
+    ''' Clicks the button and answers the file dialog it opens, each time it opens: accepts the name
+    ''' the program offers, or cancels. Returns how many times it opened.
+    ''' </summary>
+    Public Function ClickAndAnswer(ByVal button As Button, ByVal dialog As FileDialog, ByVal accept As Boolean) As Integer
+        Dim answerButton As Button = CType(GetType(FileDialog).GetField(If(accept, "openSaveButton", "cancelButton"), BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button)
+        Dim answered As Integer = 0
         Using answer As New System.Windows.Forms.Timer With {.Interval = 50}
             AddHandler answer.Tick, Sub()
                                         If Application.OpenForms.Cast(Of Form)().Any(Function(open) open.GetType().Name = "DialogForm") Then
-                                            answer.Stop()
-                                            accept.PerformClick()
+                                            answered += 1
+                                            answerButton.PerformClick()
                                         End If
                                     End Sub
             answer.Start()
             Click(button)
         End Using
-    End Sub
+        Return answered
+    End Function
 
     ''' <summary>Lets the form's timers and posted events run for a while.</summary>
     Public Sub Wait(ByVal milliseconds As Integer)
