@@ -23,12 +23,17 @@ Public Class Bench
     ''' <param name="formType">the form's full name and its program's assembly, e.g. "Project.R6552, Project"</param>
     ''' <param name="bus">bus file lines, fields separated by "|" for readability</param>
     Public Sub New(ByVal formType As String, ByVal ParamArray bus As String())
+        Me.New(Activator.CreateInstance(Type.GetType(formType, True), True), bus)
+    End Sub
+
+    ''' <param name="programForm">the form itself, for a program whose parts reach it as My.Forms' instance</param>
+    Public Sub New(ByVal programForm As Object, ByVal ParamArray bus As String())
         Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
         File.WriteAllLines(busPath, bus.Select(Function(line) line.Replace("|", vbTab)))
         Environment.SetEnvironmentVariable("GPIB_BUS", busPath)
         Environment.SetEnvironmentVariable("GPIB_LOG", logPath)
-        Form = Activator.CreateInstance(Type.GetType(formType, True), True)
-        Run(Sub() Form.Show())
+        Form = programForm
+        Run(Sub() programForm.Show())
     End Sub
 
     ''' <summary>The calls that reached the bus since the last look.</summary>
@@ -102,8 +107,14 @@ Public Class Bench
         Next
     End Sub
 
+    ''' <summary>Disposes the form and any other form the program left open.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        Run(Sub() Form.Dispose())
+        Run(Sub()
+                Form.Dispose()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    open.Dispose()
+                Next
+            End Sub)
         File.Delete(busPath)
         File.Delete(logPath)
     End Sub
