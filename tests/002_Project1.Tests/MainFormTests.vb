@@ -10,9 +10,7 @@ Public Class MainFormTests
 
     Private Shared Sub MeasureUntilStopped(ByVal bench As Bench)
         bench.Click(bench.Form.IDB_MEAS)
-        Do While bench.Form.Timer1.Enabled
-            bench.Wait(10)
-        Loop
+        bench.WaitUntil(Function() Not bench.Form.Timer1.Enabled)
     End Sub
 
     <Fact>

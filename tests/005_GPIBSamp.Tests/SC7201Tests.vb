@@ -28,7 +28,7 @@ Public Class SC7201Tests
     Public Sub InitialiseSendsSettingsAndStartsPolling()
         Using bench As New Bench(SC7201, Counter)
             bench.Click(bench.Form.INIT)
-            bench.Wait(250)
+            bench.WaitUntil(Function() bench.Form.RXDATA.Text <> "")
             bench.Form.SC7201Timer.Enabled = False
             Assert.Equal({"gpinit 1 0 0", "gpcli", "gpren", "gpclr 4", "gptmout 11", "gpwrt 4 F2R5P0"}, Settings(bench))
             Assert.Equal("1", bench.Form.MyAdrs.Text)
@@ -107,7 +107,7 @@ Public Class SC7201Tests
     <Fact>
     Public Sub FailedPollStopsPolling()
         Using bench = Initialised("4|*IDN?|SC7201")
-            bench.Wait(250)
+            bench.WaitUntil(Function() bench.Messages.Count > 0)
             Assert.Equal({"PCIGPIBAX.gpred()ｴﾗｰ :3"}, bench.Messages)
             Assert.False(bench.Form.SC7201Timer.Enabled)
         End Using

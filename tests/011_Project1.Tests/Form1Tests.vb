@@ -12,9 +12,7 @@ Public Class Form1Tests
     ''' <summary>Lets one measurement (or its failure) happen.</summary>
     Private Shared Sub NextSample(ByVal bench As Bench)
         bench.Form.IDT_STATUS.Text = ""
-        Do
-            bench.Wait(5)
-        Loop Until bench.Form.IDT_STATUS.Text <> "" Or bench.Messages.Count > 0
+        bench.WaitUntil(Function() bench.Form.IDT_STATUS.Text <> "" Or bench.Messages.Count > 0)
     End Sub
 
     <Fact>

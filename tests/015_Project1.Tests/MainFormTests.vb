@@ -101,9 +101,7 @@ Public Class MainFormTests
         Using bench = Created(Load)
             bench.Click(bench.Form.IDB_PRO_RUN)
             Assert.Equal("プログラム実行中", bench.Form.IDT_STATUS.Text)
-            Do While bench.Form.Timer1.Enabled
-                bench.Wait(20)
-            Loop
+            bench.WaitUntil(Function() Not bench.Form.Timer1.Enabled)
             Dim log As String() = bench.Log()
             Assert.Equal({"gpwrt 2 PROG:NAME 1", "gpwrt 2 PROG:STAT RUN", "gpwrt 2 SYST:ERR?", "gpred 2", "gpwrt 2 PROG:EXEC?", "gpred 2"}, log.Take(6))
             Assert.Equal({"gpwrt 2 PROG:STAT STOP", "gpwrt 2 PROG:EXEC?", "gpred 2"}, log.Skip(log.Length - 3))
@@ -120,7 +118,7 @@ Public Class MainFormTests
             bench.Wait(250)
             Assert.True(bench.Form.Timer1.Enabled)
             bench.Click(bench.Form.IDB_PRO_STOP)
-            bench.Wait(250)
+            bench.WaitUntil(Function() Not bench.Form.Timer1.Enabled)
             Assert.False(bench.Form.Timer1.Enabled)
             Assert.Contains("gpwrt 2 PROG:STAT STOP", bench.Log())
             Assert.Equal("プログラム終了", bench.Form.IDT_STATUS.Text)

@@ -56,7 +56,7 @@ Public Class SC7207Tests
             Assert.Equal({"gpwrt 7 :FUNC PER", "gpwrt 7 :FUNC?", "gpred 7", "gpwrt 7 :GATE:TIME 1", "gpwrt 7 :GATE:TIME?", "gpred 7"}, bench.Log().Take(6))
             Assert.Equal("PER", bench.Form.Element.Text)
             Assert.Equal(" 1s", bench.Form.Gate.Text)
-            bench.Wait(350)
+            bench.WaitUntil(Function() bench.Form.SampCount >= 2)
             bench.Form.Timer1.Enabled = False
             Assert.Equal("+1.234567E+3", bench.Form.Measure.Text)
             Assert.Equal("データ取込み回数：" & bench.Form.SampCount, bench.Form.Com.Text)
@@ -70,7 +70,7 @@ Public Class SC7207Tests
         Using bench = Initialised(Counter)
             bench.Click(bench.Form.MeasureStart)
             bench.Form.SampCount = 1000
-            bench.Wait(250)
+            bench.WaitUntil(Function() Not bench.Form.Timer1.Enabled)
             Assert.False(bench.Form.Timer1.Enabled)
             Assert.Equal("データ計測MAXです。", bench.Messages(0))
             Assert.True(bench.Form.MeasureStart.Enabled)
@@ -81,7 +81,7 @@ Public Class SC7207Tests
     Public Sub FailedReadingStopsTimer()
         Using bench = Initialised("7|:FUNC?|FINA", "7|:GATE:TIME?|+1E-1")
             bench.Click(bench.Form.MeasureStart)
-            bench.Wait(250)
+            bench.WaitUntil(Function() Not bench.Form.Timer1.Enabled)
             Assert.False(bench.Form.Timer1.Enabled)
             Assert.Equal("gpred()ｴﾗｰ : 3", bench.Form.Com.Text)
         End Using

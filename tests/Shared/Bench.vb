@@ -80,6 +80,14 @@ Public Class Bench
             End Sub, milliseconds)
     End Sub
 
+    ''' <summary>Lets the form's timers and posted events run until the condition holds (ten seconds at most).</summary>
+    Public Sub WaitUntil(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(10)
+        Do
+            Wait(5)
+        Loop Until condition() Or Now > until
+    End Sub
+
     ''' <summary>Does the action, closing each message box and modal form it opens, then lets posted events run.</summary>
     Public Sub Run(ByVal action As Action, Optional ByVal milliseconds As Integer = 100)
         Using closer As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -101,8 +109,8 @@ Public Class Bench
                 Messages.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
                 box.Close()
             ElseIf box.Modal And box IsNot Form And box.GetType().Name <> "DialogForm" Then
-                Dialogs.Add(box)
-                box.Close()
+                ' Closed on the tick after it is first seen, so that it has drawn itself.
+                If Dialogs.Contains(box) Then box.Close() Else Dialogs.Add(box)
             End If
         Next
     End Sub
