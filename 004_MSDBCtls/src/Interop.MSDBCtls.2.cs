@@ -239,6 +239,73 @@ namespace MSDBCtls {
     [TypeLibType((short)0x10D0)]
     public interface IDBCombo
     {
+        // Properties by the DispIds the AxDBCombo wrapper gives them; VisibleItems takes the one
+        // free id in that table (18).
+        [DispId(0)]
+        string defText { get; set; }
+        [DispId(1)]
+        string ListField { get; set; }
+        [DispId(2)]
+        string BoundText { get; set; }
+        [DispId(3)]
+        string BoundColumn { get; set; }
+        [DispId(4)]
+        StyleConstants Style { get; set; }
+        [DispId(5)]
+        MousePointerConstants MousePointer { get; set; }
+        [DispId(6)]
+        bool Locked { get; set; }
+        [DispId(7)]
+        stdole.IPictureDisp MouseIcon { get; set; }
+        [DispId(8)]
+        bool IntegralHeight { get; set; }
+        [DispId(9)]
+        int SelStart { get; set; }
+        [DispId(10)]
+        int SelLength { get; set; }
+        [DispId(11)]
+        string SelText { get; set; }
+        [DispId(12)]
+        MatchEntryConstants MatchEntry { get; set; }
+        [DispId(13)]
+        object SelectedItem { get; }
+        [DispId(14)]
+        short VisibleCount { get; }
+        [DispId(15)]
+        string Text { get; set; }
+        [DispId(16)]
+        IRowCursor RowSource { get; set; }
+        [DispId(-501)]
+        uint BackColor { get; set; }
+        [DispId(-513)]
+        uint ForeColor { get; set; }
+        [DispId(-512)]
+        stdole.IFontDisp Font { get; set; }
+        [DispId(-514)]
+        bool Enabled { get; set; }
+        [DispId(19)]
+        bool MatchedWithList { get; }
+        [DispId(20)]
+        AppearanceConstants Appearance { get; set; }
+        [DispId(-515)]
+        int Hwnd { get; }
+        [DispId(-611)]
+        bool RightToLeft { get; set; }
+        [DispId(1550)]
+        OLEDragConstants OLEDragMode { get; set; }
+        [DispId(1551)]
+        OLEDropConstants OLEDropMode { get; set; }
+        [DispId(100)]
+        short CacheUp { get; set; }
+        [DispId(101)]
+        short CacheDown { get; set; }
+        [DispId(102)]
+        bool SmoothScroll { get; set; }
+        [DispId(18)]
+        [SpecialName]
+        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.Struct)]
+        object get_VisibleItems([In] short nIndex);
         /// <summary>
         /// PreserveSig means a failing HRESULT from this call is not turned into a .NET exception;
         /// a failed call returns without notice.
@@ -283,6 +350,65 @@ namespace MSDBCtls {
     [TypeLibType((short)0x10D0)]
     public interface IDBList
     {
+        // Properties by the DispIds the AxDBList wrapper gives them; VisibleItems takes the one
+        // free id in that table (14).
+        [DispId(0)]
+        string defText { get; set; }
+        [DispId(1)]
+        bool Locked { get; set; }
+        [DispId(2)]
+        string BoundText { get; set; }
+        [DispId(3)]
+        IRowCursor RowSource { get; set; }
+        [DispId(4)]
+        string BoundColumn { get; set; }
+        [DispId(5)]
+        MousePointerConstants MousePointer { get; set; }
+        [DispId(6)]
+        stdole.IPictureDisp MouseIcon { get; set; }
+        [DispId(7)]
+        bool IntegralHeight { get; set; }
+        [DispId(8)]
+        MatchEntryConstants MatchEntry { get; set; }
+        [DispId(9)]
+        object SelectedItem { get; }
+        [DispId(10)]
+        short VisibleCount { get; }
+        [DispId(11)]
+        string Text { get; set; }
+        [DispId(12)]
+        string ListField { get; set; }
+        [DispId(-512)]
+        stdole.IFontDisp Font { get; set; }
+        [DispId(-514)]
+        bool Enabled { get; set; }
+        [DispId(-501)]
+        uint BackColor { get; set; }
+        [DispId(-513)]
+        uint ForeColor { get; set; }
+        [DispId(15)]
+        bool MatchedWithList { get; }
+        [DispId(16)]
+        AppearanceConstants Appearance { get; set; }
+        [DispId(-611)]
+        bool RightToLeft { get; set; }
+        [DispId(-515)]
+        int Hwnd { get; }
+        [DispId(1550)]
+        OLEDragConstants OLEDragMode { get; set; }
+        [DispId(1551)]
+        OLEDropConstants OLEDropMode { get; set; }
+        [DispId(100)]
+        short CacheUp { get; set; }
+        [DispId(101)]
+        short CacheDown { get; set; }
+        [DispId(102)]
+        bool SmoothScroll { get; set; }
+        [DispId(14)]
+        [SpecialName]
+        [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.Struct)]
+        object get_VisibleItems([In] short nIndex);
         [DispId(-552)]
         [TypeLibFunc((short)0x0040)]
         [MethodImplAttribute(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]

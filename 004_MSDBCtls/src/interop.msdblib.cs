@@ -11,6 +11,74 @@ namespace MSDBCtls
     [Guid("02A69B00-081B-101B-8933-08002B2F4F5A"), ComImport, ComSourceInterfaces("MSDBCtls.DDBListEvents\0\0"), ClassInterface((short) 0), TypeLibType((short) 0x26)]
     public class DBListClass : IDBList, DBList, DDBListEvents_Event
     {
+        [DispId(0)]
+        public virtual extern string defText { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(1)]
+        public virtual extern bool Locked { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(2)]
+        public virtual extern string BoundText { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(3)]
+        public virtual extern IRowCursor RowSource { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(4)]
+        public virtual extern string BoundColumn { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(5)]
+        public virtual extern MousePointerConstants MousePointer { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(6)]
+        public virtual extern stdole.IPictureDisp MouseIcon { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(7)]
+        public virtual extern bool IntegralHeight { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(8)]
+        public virtual extern MatchEntryConstants MatchEntry { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(9)]
+        public virtual extern object SelectedItem { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(10)]
+        public virtual extern short VisibleCount { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(11)]
+        public virtual extern string Text { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(12)]
+        public virtual extern string ListField { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-512)]
+        public virtual extern stdole.IFontDisp Font { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-514)]
+        public virtual extern bool Enabled { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-501)]
+        public virtual extern uint BackColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-513)]
+        public virtual extern uint ForeColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(15)]
+        public virtual extern bool MatchedWithList { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(16)]
+        public virtual extern AppearanceConstants Appearance { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-611)]
+        public virtual extern bool RightToLeft { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-515)]
+        public virtual extern int Hwnd { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(1550)]
+        public virtual extern OLEDragConstants OLEDragMode { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(1551)]
+        public virtual extern OLEDropConstants OLEDropMode { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(100)]
+        public virtual extern short CacheUp { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(101)]
+        public virtual extern short CacheDown { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(102)]
+        public virtual extern bool SmoothScroll { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(14), MethodImpl(MethodImplOptions.InternalCall), SpecialName][return: MarshalAs(UnmanagedType.Struct)]
+        public virtual extern object get_VisibleItems([In] short nIndex);
+        public virtual extern event DDBListEvents_ClickEventHandler Click;
+        public virtual extern event DDBListEvents_DblClickEventHandler DblClick;
+        public virtual extern event DDBListEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event DDBListEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event DDBListEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event DDBListEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event DDBListEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event DDBListEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event DDBListEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event DDBListEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event DDBListEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event DDBListEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event DDBListEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event DDBListEvents_OLEDragDropEventHandler OLEDragDrop;
         /// <summary>
         /// A property put of an interface pointer is exposed as a let_ method marked SpecialName,
         /// so callers reach it through the property on the class interface rather than by calling
@@ -51,6 +119,83 @@ namespace MSDBCtls
     [Guid("FAEEE760-117E-101B-8933-08002B2F4F5A"), ComImport, ClassInterface((short) 0), TypeLibType((short) 0x26), ComSourceInterfaces("MSDBCtls.DDBComboEvents\0\0")]
     public class DBComboClass : IDBCombo, DBCombo, DDBComboEvents_Event
     {
+        [DispId(0)]
+        public virtual extern string defText { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(1)]
+        public virtual extern string ListField { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(2)]
+        public virtual extern string BoundText { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(3)]
+        public virtual extern string BoundColumn { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(4)]
+        public virtual extern StyleConstants Style { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(5)]
+        public virtual extern MousePointerConstants MousePointer { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(6)]
+        public virtual extern bool Locked { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(7)]
+        public virtual extern stdole.IPictureDisp MouseIcon { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(8)]
+        public virtual extern bool IntegralHeight { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(9)]
+        public virtual extern int SelStart { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(10)]
+        public virtual extern int SelLength { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(11)]
+        public virtual extern string SelText { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(12)]
+        public virtual extern MatchEntryConstants MatchEntry { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(13)]
+        public virtual extern object SelectedItem { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(14)]
+        public virtual extern short VisibleCount { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(15)]
+        public virtual extern string Text { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(16)]
+        public virtual extern IRowCursor RowSource { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-501)]
+        public virtual extern uint BackColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-513)]
+        public virtual extern uint ForeColor { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-512)]
+        public virtual extern stdole.IFontDisp Font { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-514)]
+        public virtual extern bool Enabled { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(19)]
+        public virtual extern bool MatchedWithList { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(20)]
+        public virtual extern AppearanceConstants Appearance { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(-515)]
+        public virtual extern int Hwnd { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId(-611)]
+        public virtual extern bool RightToLeft { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(1550)]
+        public virtual extern OLEDragConstants OLEDragMode { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(1551)]
+        public virtual extern OLEDropConstants OLEDropMode { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(100)]
+        public virtual extern short CacheUp { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(101)]
+        public virtual extern short CacheDown { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(102)]
+        public virtual extern bool SmoothScroll { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(18), MethodImpl(MethodImplOptions.InternalCall), SpecialName][return: MarshalAs(UnmanagedType.Struct)]
+        public virtual extern object get_VisibleItems([In] short nIndex);
+        public virtual extern event DDBComboEvents_ClickEventHandler Click;
+        public virtual extern event DDBComboEvents_DblClickEventHandler DblClick;
+        public virtual extern event DDBComboEvents_KeyDownEventHandler KeyDown;
+        public virtual extern event DDBComboEvents_KeyPressEventHandler KeyPress;
+        public virtual extern event DDBComboEvents_KeyUpEventHandler KeyUp;
+        public virtual extern event DDBComboEvents_MouseDownEventHandler MouseDown;
+        public virtual extern event DDBComboEvents_MouseMoveEventHandler MouseMove;
+        public virtual extern event DDBComboEvents_MouseUpEventHandler MouseUp;
+        public virtual extern event DDBComboEvents_ChangeEventHandler Change;
+        public virtual extern event DDBComboEvents_OLEStartDragEventHandler OLEStartDrag;
+        public virtual extern event DDBComboEvents_OLEGiveFeedbackEventHandler OLEGiveFeedback;
+        public virtual extern event DDBComboEvents_OLESetDataEventHandler OLESetData;
+        public virtual extern event DDBComboEvents_OLECompleteDragEventHandler OLECompleteDrag;
+        public virtual extern event DDBComboEvents_OLEDragOverEventHandler OLEDragOver;
+        public virtual extern event DDBComboEvents_OLEDragDropEventHandler OLEDragDrop;
         /// <summary>
         /// The combo box puts MouseIcon at dispatch id 7 while the list uses 6, so these ids must
         /// not be copied from one class to the other.

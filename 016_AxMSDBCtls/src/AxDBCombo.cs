@@ -802,6 +802,24 @@ namespace AxMSDBCtls {
         }
 
         /// <summary>
+        /// Where AxHost cannot create the ActiveX control (no COM), the stand-in carrying this
+        /// CLSID is created instead and its events connected to the multicaster; the host then has
+        /// no window of its own.
+        /// </summary>
+        protected override void CreateHandle() {
+            try {
+                base.CreateHandle();
+            }
+            catch (NotSupportedException) {
+                if (ocx == null) {
+                    ocx = (MSDBCtls.IDBCombo)ControlWithoutCom.Create(typeof(AxDBCombo));
+                    eventMulticaster = new AxDBComboEventMulticaster(this);
+                    ControlWithoutCom.Connect(ocx, typeof(MSDBCtls.DDBComboEvents_Event), eventMulticaster);
+                }
+            }
+        }
+
+        /// <summary>
         /// Called by AxHost once the control exists. Any failure is swallowed: the host still
         /// works, but no COM event reaches the handlers and cookie stays null.
         /// </summary>

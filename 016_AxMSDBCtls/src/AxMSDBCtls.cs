@@ -506,6 +506,25 @@ namespace AxMSDBCtls
 	}
 
 	/// <summary>
+	/// Where AxHost cannot create the ActiveX control (no COM), the stand-in carrying this CLSID
+	/// is created instead and its events connected to the multicaster; the host then has no window
+	/// of its own.
+	/// </summary>
+	protected override void CreateHandle()
+	{
+		try {
+			base.CreateHandle();
+		}
+		catch (NotSupportedException) {
+			if (ocx == null) {
+				ocx = (MSDBCtls.IDBList) ControlWithoutCom.Create(typeof(AxDBList));
+				eventMulticaster = new AxDBListEventMulticaster(this);
+				ControlWithoutCom.Connect(ocx, typeof(MSDBCtls.DDBListEvents_Event), eventMulticaster);
+			}
+		}
+	}
+
+	/// <summary>
 	/// Any exception from Disconnect is swallowed. This includes the null reference thrown when
 	/// CreateSink never set cookie.
 	/// </summary>

@@ -113,12 +113,12 @@ namespace AxMSDBCtls
             this.parent = parent;
         }
 
-        public void ClickEvent() {
+        public void Click(short Area) {
             DDBComboEvents_ClickEvent e = new DDBComboEvents_ClickEvent();
             parent.RaiseOnClickEvent(parent, e);
         }
 
-        public void DblClick() {
+        public void DblClick(short Area) {
             DDBComboEvents_DblClickEvent e = new DDBComboEvents_DblClickEvent();
             parent.RaiseOnDblClick(parent, e);
         }
@@ -128,7 +128,7 @@ namespace AxMSDBCtls
         /// back to the ref parameter lets the control see the new key. Shift is read-only in the
         /// args, so it is not returned.
         /// </summary>
-        public void KeyDownEvent(ref short KeyCode, short Shift) {
+        public void KeyDown(ref short KeyCode, short Shift) {
             DDBComboEvents_KeyDownEvent e = new DDBComboEvents_KeyDownEvent(KeyCode, Shift);
             parent.RaiseOnKeyDownEvent(parent, e);
             KeyCode = e.KeyCode;
@@ -138,13 +138,13 @@ namespace AxMSDBCtls
         /// Any KeyAscii value a handler sets is written back. This lets handlers change the
         /// character the control receives.
         /// </summary>
-        public void KeyPressEvent(ref short KeyAscii) {
+        public void KeyPress(ref short KeyAscii) {
             DDBComboEvents_KeyPressEvent e = new DDBComboEvents_KeyPressEvent(KeyAscii);
             parent.RaiseOnKeyPressEvent(parent, e);
             KeyAscii = e.KeyAscii;
         }
 
-        public void KeyUpEvent(ref short KeyCode, short Shift) {
+        public void KeyUp(ref short KeyCode, short Shift) {
             DDBComboEvents_KeyUpEvent e = new DDBComboEvents_KeyUpEvent(KeyCode, Shift);
             parent.RaiseOnKeyUpEvent(parent, e);
             KeyCode = e.KeyCode;
@@ -154,17 +154,17 @@ namespace AxMSDBCtls
         /// The mouse events pass their parameters by value, so nothing a handler does flows back to
         /// the control.
         /// </summary>
-        public void MouseDownEvent(short Button, short Shift, float x, float y) {
+        public void MouseDown(short Button, short Shift, int x, int y) {
             DDBComboEvents_MouseDownEvent e = new DDBComboEvents_MouseDownEvent(Button, Shift, x, y);
             parent.RaiseOnMouseDownEvent(parent, e);
         }
 
-        public void MouseMoveEvent(short Button, short Shift, float x, float y) {
+        public void MouseMove(short Button, short Shift, int x, int y) {
             DDBComboEvents_MouseMoveEvent e = new DDBComboEvents_MouseMoveEvent(Button, Shift, x, y);
             parent.RaiseOnMouseMoveEvent(parent, e);
         }
 
-        public void MouseUpEvent(short Button, short Shift, float x, float y) {
+        public void MouseUp(short Button, short Shift, int x, int y) {
             DDBComboEvents_MouseUpEvent e = new DDBComboEvents_MouseUpEvent(Button, Shift, x, y);
             parent.RaiseOnMouseUpEvent(parent, e);
         }
@@ -178,10 +178,10 @@ namespace AxMSDBCtls
         /// Both ref values flow back, so a handler can supply the drag data and narrow the allowed
         /// effects before the drag starts.
         /// </summary>
-        public void OLEStartDrag(ref object Data, ref int AllowedEffects) {
+        public void OLEStartDrag(ref MSDBCtls.DataObject Data, ref int AllowedEffects) {
             DDBComboEvents_OLEStartDragEvent e = new DDBComboEvents_OLEStartDragEvent(Data, AllowedEffects);
             parent.RaiseOnOLEStartDrag(parent, e);
-            Data = e.Data;
+            Data = (MSDBCtls.DataObject)e.Data;
             AllowedEffects = e.AllowedEffects;
         }
 
@@ -199,11 +199,11 @@ namespace AxMSDBCtls
         /// <summary>
         /// Data and DataFormat are returned to the drag source after the handler runs.
         /// </summary>
-        public void OLESetData(ref object Data, ref int DataFormat) {
+        public void OLESetData(ref MSDBCtls.DataObject Data, ref short DataFormat) {
             DDBComboEvents_OLESetDataEvent e = new DDBComboEvents_OLESetDataEvent(Data, DataFormat);
             parent.RaiseOnOLESetData(parent, e);
-            Data = e.Data;
-            DataFormat = e.DataFormat;
+            Data = (MSDBCtls.DataObject)e.Data;
+            DataFormat = (short)e.DataFormat;
         }
 
         public void OLECompleteDrag(ref int Effect) {
@@ -216,28 +216,28 @@ namespace AxMSDBCtls
         /// Data is read-only in the args and is not copied back. Every other ref value, including
         /// coordinates and State, is returned even if the handler left it unchanged.
         /// </summary>
-        public void OLEDragOver(ref object Data, ref int Effect, ref int Button, ref int Shift, ref float x, ref float y, ref int State) {
+        public void OLEDragOver(ref MSDBCtls.DataObject Data, ref int Effect, ref short Button, ref short Shift, ref float x, ref float y, ref short State) {
             DDBComboEvents_OLEDragOverEvent e = new DDBComboEvents_OLEDragOverEvent(Data, Effect, Button, Shift, x, y, State);
             parent.RaiseOnOLEDragOver(parent, e);
             Effect = e.Effect;
-            Button = e.Button;
-            Shift = e.Shift;
+            Button = (short)e.Button;
+            Shift = (short)e.Shift;
             x = e.X;
             y = e.Y;
-            State = e.State;
+            State = (short)e.State;
         }
 
         /// <summary>
         /// Unlike OLEDragOver, Data is writable here and is copied back along with the other
         /// values.
         /// </summary>
-        public void OLEDragDrop(ref object Data, ref int Effect, ref int Button, ref int Shift, ref float x, ref float y) {
+        public void OLEDragDrop(ref MSDBCtls.DataObject Data, ref int Effect, ref short Button, ref short Shift, ref float x, ref float y) {
             DDBComboEvents_OLEDragDropEvent e = new DDBComboEvents_OLEDragDropEvent(Data, Effect, Button, Shift, x, y);
             parent.RaiseOnOLEDragDrop(parent, e);
-            Data = e.Data;
+            Data = (MSDBCtls.DataObject)e.Data;
             Effect = e.Effect;
-            Button = e.Button;
-            Shift = e.Shift;
+            Button = (short)e.Button;
+            Shift = (short)e.Shift;
             x = e.X;
             y = e.Y;
         }
