@@ -1,21 +1,24 @@
-// Example: an AxDBList and an AxDBCombo sited on a form (the stand-ins in stubs/MSDBCtls answer
-// for Microsoft's controls here). It sets and reads their properties, calls ReFill, raises events
+// Example: an AxDBList, an AxDBCombo and an AxDBGrid sited on a form (the stand-ins in
+// stubs/MSDBCtls and stubs/MSDBGrid answer for Microsoft's controls here). It sets and reads their properties, calls ReFill, raises events
 // through the stand-ins as a user's clicks and typing would, and prints what the handlers receive.
 using System;
 using System.Reflection;
 using System.Windows.Forms;
 using AxMSDBCtls;
+using AxMSDBGrid;
 
 static class Program
 {
     [STAThread]
     static void Main()
     {
-        Form form = new Form { Text = "DBList and DBCombo" };
+        Form form = new Form { Text = "DBList, DBCombo and DBGrid" };
         AxDBList list = new AxDBList();
         AxDBCombo combo = new AxDBCombo { Top = 120 };
         form.Controls.Add(list);
+        AxDBGrid grid = new AxDBGrid { Top = 200 };
         form.Controls.Add(combo);
+        form.Controls.Add(grid);
 
         list.ClickEvent += (sender, e) => Console.WriteLine("list Click");
         list.KeyPressEvent += (sender, e) =>
@@ -25,6 +28,12 @@ static class Program
         };
         combo.ClickEvent += (sender, e) => Console.WriteLine("combo Click");
         combo.Change += (sender, e) => Console.WriteLine("combo Change, its text now '" + combo.CtlText + "'");
+        grid.HeadClick += (sender, e) => Console.WriteLine("grid HeadClick on column " + e.colIndex);
+        grid.BeforeColUpdate += (sender, e) =>
+        {
+            Console.WriteLine("grid BeforeColUpdate column " + e.colIndex + ", old value " + e.oldValue + ": cancelled");
+            e.cancel = 1;
+        };
 
         form.Shown += delegate
         {
@@ -48,6 +57,11 @@ static class Program
             comboControl.Click(2);
             ((MSDBCtls.DBCombo)Control(combo)).Text = "Kyoto";
             comboControl.Change();
+
+            MSDBGrid.StandIn.DBGrid gridControl = (MSDBGrid.StandIn.DBGrid)Control(grid);
+            gridControl.Raise("HeadClick", (short)2);
+            object[] update = gridControl.Raise("BeforeColUpdate", (short)1, "Nagoya", (short)0);
+            Console.WriteLine("the grid got back cancel " + update[2]);
             form.Close();
         };
         Application.Run(form);
