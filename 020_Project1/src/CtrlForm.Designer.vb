@@ -152,7 +152,7 @@ Partial Class CtrlForm
         Me.TextSinFreq.BackColor = System.Drawing.SystemColors.Window
         Me.TextSinFreq.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.TextSinFreq.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.TextSinFreq.Location = New System.Drawing.Point(90, 62)
+        Me.TextSinFreq.Location = New System.Drawing.Point(90, 96)
         Me.TextSinFreq.MaxLength = 5
         Me.TextSinFreq.Name = "TextSinFreq"
         Me.TextSinFreq.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -166,7 +166,7 @@ Partial Class CtrlForm
         Me.TextSampFreq.BackColor = System.Drawing.SystemColors.Window
         Me.TextSampFreq.Cursor = System.Windows.Forms.Cursors.IBeam
         Me.TextSampFreq.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.TextSampFreq.Location = New System.Drawing.Point(90, 96)
+        Me.TextSampFreq.Location = New System.Drawing.Point(90, 62)
         Me.TextSampFreq.MaxLength = 5
         Me.TextSampFreq.Name = "TextSampFreq"
         Me.TextSampFreq.RightToLeft = System.Windows.Forms.RightToLeft.No
