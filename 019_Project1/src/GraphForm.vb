@@ -16,22 +16,22 @@ Friend Class GraphForm
 		Dim pen As System.Drawing.Pen
 		
 		pen = New System.Drawing.Pen(System.Drawing.Color.Black, 2)
-		' Each pass draws segment i to i + 1 for both series. It reads index i + 1, so each buffer
-		' needs at least DataLen + 1 values. DataLen 0 draws nothing.
-		For i = 0 To DataLen - 1
-			' The / is floating division, so the ratio is not truncated, and the last segment ends
+		' Each pass draws segment i to i + 1 for both series, so only the DataLen points received
+		' are drawn. Fewer than two points draw nothing.
+		For i = 0 To DataLen - 2
+			' The / is floating division, so the ratio is not truncated, and the last point lands
 			' at the full width.
-			point(0).x = i / DataLen * IDP_GRAPH.Width
+			point(0).x = i / (DataLen - 1) * IDP_GRAPH.Width
 			' A value of 100 maps to the top, 0 to the middle and -100 to the bottom. With Height
 			' 265, a value of 50 gives 132.5 - 66.25, stored as 66.
 			point(0).y = IDP_GRAPH.Height / 2 - DataBuf1(i) / 100 * IDP_GRAPH.Height / 2
-			point(1).x = (i + 1) / DataLen * IDP_GRAPH.Width
+			point(1).x = (i + 1) / (DataLen - 1) * IDP_GRAPH.Width
 			point(1).y = IDP_GRAPH.Height / 2 - DataBuf1(i + 1) / 100 * IDP_GRAPH.Height / 2
 			grph.DrawLine(pen, point(0).x, point(0).y, point(1).x, point(1).y)
 			
-			point(0).x = i / DataLen * IDP_GRAPH.Width
+			point(0).x = i / (DataLen - 1) * IDP_GRAPH.Width
 			point(0).y = IDP_GRAPH.Height / 2 - DataBuf2(i) / 100 * IDP_GRAPH.Height / 2
-			point(1).x = (i + 1) / DataLen * IDP_GRAPH.Width
+			point(1).x = (i + 1) / (DataLen - 1) * IDP_GRAPH.Width
 			point(1).y = IDP_GRAPH.Height / 2 - DataBuf2(i + 1) / 100 * IDP_GRAPH.Height / 2
 			grph.DrawLine(pen, point(0).x, point(0).y, point(1).x, point(1).y)
 		Next i

@@ -1,4 +1,6 @@
+Imports System.Drawing
 Imports System.IO
+Imports System.Windows.Forms
 
 Public Class MainFormTests
     Private Const MainForm As String = "Project1.MainForm, Project1"
@@ -85,6 +87,22 @@ Public Class MainFormTests
             Assert.Equal("データ数 [ 4]個", graph.IDS_MAX.Text)
             Assert.True(bench.Form.IDB_CSVSAVE.Enabled)
             Assert.Empty(bench.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GraphEndsAtTheLastPointReceived()
+        Using bench = Initialised("10|SPOLL|65", "10|MATH?|OFF", "10|DTWAVE?|#800000002\x32\x32")
+            bench.Click(bench.Form.IDB_WAVE)
+            Dim graph As PictureBox = CType(bench.Dialogs.Single(), Object).IDP_GRAPH
+            Using image As New Bitmap(graph.Width, graph.Height)
+                graph.DrawToBitmap(image, New Rectangle(0, 0, graph.Width, graph.Height))
+                ' Both series hold 50, 50: one level line a quarter of the way down, up to the right edge.
+                Dim x As Integer = graph.Width - 6
+                Dim black As Integer() = Enumerable.Range(0, graph.Height).Where(Function(y) image.GetPixel(x, y).ToArgb() = Color.Black.ToArgb()).ToArray()
+                Assert.NotEmpty(black)
+                Assert.All(black, Sub(y) Assert.InRange(y, graph.Height \ 4 - 2, graph.Height \ 4 + 2))
+            End Using
         End Using
     End Sub
 
