@@ -85,6 +85,7 @@ Option Explicit On
         Me.Location = New System.Drawing.Point(4, 23)
         Me.Name = "GraphForm"
         Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "ｸﾞﾗﾌ"
         CType(Me.IDP_GRAPH, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
