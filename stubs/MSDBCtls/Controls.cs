@@ -7,13 +7,10 @@ using System.Runtime.InteropServices;
 namespace MSDBCtls.StandIn
 {
     /// <summary>
-    /// Stand-in for the list control: keeps what is set on it and counts ReFill and Refresh;
-    /// calling one of its list event methods (DDBListEvents) raises that event to what is
-    /// connected.
+    /// What the list and the combo stand-ins share: they keep what is set on them and count
+    /// ReFill and Refresh.
     /// </summary>
-    [Guid("02A69B00-081B-101B-8933-08002B2F4F5A")]
-    [ClassInterface(ClassInterfaceType.None)]
-    public class DBList : MSDBCtls.DBList, MSDBCtls.DDBListEvents
+    public abstract class DataBoundControl
     {
         public string defText { get; set; }
         public bool Locked { get; set; }
@@ -51,7 +48,17 @@ namespace MSDBCtls.StandIn
         public void AboutBox() { }
         public void OLEDrag() { }
         public void let_MouseIcon(stdole.IPictureDisp ppMouseIconDisp) { MouseIcon = ppMouseIconDisp; }
+    }
 
+    /// <summary>
+    /// Stand-in for the list control: keeps what is set on it and counts ReFill and Refresh;
+    /// calling one of its list event methods (DDBListEvents) raises that event to what is
+    /// connected.
+    /// </summary>
+    [Guid("02A69B00-081B-101B-8933-08002B2F4F5A")]
+    [ClassInterface(ClassInterfaceType.None)]
+    public class DBList : DataBoundControl, MSDBCtls.DBList, MSDBCtls.DDBListEvents
+    {
         public event MSDBCtls.DDBListEvents_ClickEventHandler Click;
         public event MSDBCtls.DDBListEvents_DblClickEventHandler DblClick;
         public event MSDBCtls.DDBListEvents_KeyDownEventHandler KeyDown;
@@ -90,48 +97,12 @@ namespace MSDBCtls.StandIn
     /// </summary>
     [Guid("FAEEE760-117E-101B-8933-08002B2F4F5A")]
     [ClassInterface(ClassInterfaceType.None)]
-    public class DBCombo : MSDBCtls.DBCombo, MSDBCtls.DDBComboEvents
+    public class DBCombo : DataBoundControl, MSDBCtls.DBCombo, MSDBCtls.DDBComboEvents
     {
-        public string defText { get; set; }
-        public string ListField { get; set; }
-        public string BoundText { get; set; }
-        public string BoundColumn { get; set; }
         public MSDBCtls.StyleConstants Style { get; set; }
-        public MSDBCtls.MousePointerConstants MousePointer { get; set; }
-        public bool Locked { get; set; }
-        public stdole.IPictureDisp MouseIcon { get; set; }
-        public bool IntegralHeight { get; set; }
         public int SelStart { get; set; }
         public int SelLength { get; set; }
         public string SelText { get; set; }
-        public MSDBCtls.MatchEntryConstants MatchEntry { get; set; }
-        public object SelectedItem { get; internal set; }
-        public short VisibleCount { get; internal set; }
-        public string Text { get; set; }
-        public MSDBCtls.IRowCursor RowSource { get; set; }
-        public uint BackColor { get; set; }
-        public uint ForeColor { get; set; }
-        public stdole.IFontDisp Font { get; set; }
-        public bool Enabled { get; set; }
-        public bool MatchedWithList { get; internal set; }
-        public MSDBCtls.AppearanceConstants Appearance { get; set; }
-        public int Hwnd { get; internal set; }
-        public bool RightToLeft { get; set; }
-        public MSDBCtls.OLEDragConstants OLEDragMode { get; set; }
-        public MSDBCtls.OLEDropConstants OLEDropMode { get; set; }
-        public short CacheUp { get; set; }
-        public short CacheDown { get; set; }
-        public bool SmoothScroll { get; set; }
-
-        public int ReFills { get; private set; }
-        public int Refreshes { get; private set; }
-
-        public void ReFill() { ReFills++; }
-        public void Refresh() { Refreshes++; }
-        public object get_VisibleItems(short nIndex) { return null; }
-        public void AboutBox() { }
-        public void OLEDrag() { }
-        public void let_MouseIcon(stdole.IPictureDisp ppMouseIconDisp) { MouseIcon = ppMouseIconDisp; }
 
         public event MSDBCtls.DDBComboEvents_ClickEventHandler Click;
         public event MSDBCtls.DDBComboEvents_DblClickEventHandler DblClick;
