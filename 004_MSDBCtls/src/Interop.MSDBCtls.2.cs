@@ -8,7 +8,7 @@ namespace MSDBCtls {
     /// </summary>
     [ComImport]
     [CoClass(typeof(DataObjectFilesClass))]
-    [Guid("2334D2B4-713E-11CF-8AE5-00AA00C00905")]
+    [Guid("2334D2B3-713E-11CF-8AE5-00AA00C00905")]
     public interface DataObjectFiles : IVBDataObjectFiles {
     }
 
