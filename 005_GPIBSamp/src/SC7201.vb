@@ -239,9 +239,12 @@ Friend Class SC7201
 			MsgBox(Msg, MsgBoxStyle.Critical, "GPIB")
 			Exit Sub
 		End If
-		' The designer interval of 1 is always replaced by 100 before the timer is enabled.
-		SC7201Timer.Interval = 100
-		SC7201Timer.Enabled = True
+		' The designer interval of 1 is always replaced by 100 before the timer is enabled. As in
+		' the other handlers, polling is not started on a manual range.
+		If (RangeFlag <> 6) And (RangeFlag <> 7) And (RangeFlag <> 8) Then
+			SC7201Timer.Interval = 100
+			SC7201Timer.Enabled = True
+		End If
 		CHECK.Enabled = True
 		RANGE.Enabled = True
 		TIME.Enabled = True
@@ -258,8 +261,8 @@ Friend Class SC7201
 		Status = CShort(PCIGPIBAX.gpwrt(GpAdrsBuf, "G0"))
 		If Status <> 0 Then
 			Msg = "PCIGPIBAX.gpwrt()ｴﾗｰ :" & CStr(Status)
-			MsgBox(Msg, MsgBoxStyle.Critical, "GPIB")
 			SC7201Timer.Enabled = False
+			MsgBox(Msg, MsgBoxStyle.Critical, "GPIB")
 			Exit Sub
 		End If
 		
@@ -268,8 +271,8 @@ Friend Class SC7201
 		Status = CShort(PCIGPIBAX.gpred(GpAdrsBuf, RBuf, Len(RBuf)))
 		If Status <> 0 Then
 			Msg = "PCIGPIBAX.gpred()ｴﾗｰ :" & CStr(Status)
-			MsgBox(Msg, MsgBoxStyle.Critical, "GPIB")
 			SC7201Timer.Enabled = False
+			MsgBox(Msg, MsgBoxStyle.Critical, "GPIB")
 			Exit Sub
 		End If
 		' Shows 14 characters of the reply, starting at the sixth.

@@ -1,3 +1,5 @@
+Imports System.Windows.Forms
+
 Public Class SC7201Tests
     Private Const SC7201 As String = "GPIBSamp.SC7201, GPIBSamp"
     Private Const Counter As String = "4|G0|FA   +1.2345678E+06  "
@@ -105,11 +107,18 @@ Public Class SC7201Tests
     End Sub
 
     <Fact>
-    Public Sub FailedPollStopsPolling()
-        Using bench = Initialised("4|*IDN?|SC7201")
+    Public Sub FailedPollStopsPollingBeforeItsMessage()
+        Using bench As New Bench(SC7201, "4|*IDN?|SC7201"), watch As New Timer With {.Interval = 10}
+            Dim pollingUnderMessage As New List(Of Boolean)
+            AddHandler watch.Tick, Sub()
+                                       If Application.OpenForms.Cast(Of Form)().Any(Function(box) box.GetType().Name = "MessageBoxForm") Then pollingUnderMessage.Add(bench.Form.SC7201Timer.Enabled)
+                                   End Sub
+            watch.Start()
+            bench.Click(bench.Form.INIT)
             bench.WaitUntil(Function() bench.Messages.Count > 0)
             Assert.Equal({"PCIGPIBAX.gpred()ｴﾗｰ :3"}, bench.Messages)
-            Assert.False(bench.Form.SC7201Timer.Enabled)
+            Assert.NotEmpty(pollingUnderMessage)
+            Assert.DoesNotContain(True, pollingUnderMessage)
         End Using
     End Sub
 
