@@ -42,6 +42,7 @@ Friend Class HP20Ctrl
 		
 		Dim Ret As Short
 		
+		ComdOutStart.Enabled = False
 		Ret = GetCtrlParam
 		
 		If Ret = -1 Then

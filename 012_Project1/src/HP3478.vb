@@ -35,6 +35,7 @@ Partial Friend Class HP3478
         ' The address is copied from the text box only here, so later edits have no effect on
         ' start or read until this button is clicked again.
         GpAdrsBuf = GpibAdrs.Text
+        OK.Enabled = False
 
         ' PCI-GPIBの初期化（スレーブ設定）
         Status = PCIGPIBAX.gpinit(MyGpibAdrs, 0, 0)

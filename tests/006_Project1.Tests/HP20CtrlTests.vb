@@ -32,7 +32,7 @@ Public Class HP20CtrlTests
 
     <Fact>
     Public Sub InitialiseRejectsBadAddressesAndMissingGenerator()
-        Using bench As New Bench(HP20Ctrl, Generator)
+        Using bench = Initialised("FSK波形", Generator)
             bench.Form.TextMachineGpAdrs.Text = "31"
             bench.Click(bench.Form.ComdInit)
             bench.Form.TextMachineGpAdrs.Text = "1"
