@@ -94,6 +94,8 @@ Friend Class Form1
 
 		'データ取得
 		DspVal = Val(InData.Text)
+		' The sign is set by the polarity buttons, so a negative value is out of range.
+		If DspVal < 0 Then MsgBox("レンジオーバー", MsgBoxStyle.Critical) : Exit Sub
 						
 		'バッファのメモリ確保
         szBuf = New String(Chr(0), 256)
@@ -102,7 +104,7 @@ Friend Class Form1
 		Select Case True
 			' Each range maps its own unit (mV, V or mA) to a count where full scale is 10000: 10
 			' × 1000, 100 × 100 and 1 × 10000 all give 10000. Only the upper bound is checked
-			' here.
+			' here; a negative value was refused above.
 			Case Range10mV.Checked
                 If DspVal <= 10.0# Then
                     szBuf = "V0"
@@ -240,6 +242,7 @@ Friend Class Form1
 
 		'データ取得
 		DspVal = Val(SweepInputData.Text)
+		If DspVal < 0 Then MsgBox("レンジオーバー", MsgBoxStyle.Critical) : Exit Sub
 				
 		'バッファのメモリ確保
         szBuf = New String(Chr(0), 256)

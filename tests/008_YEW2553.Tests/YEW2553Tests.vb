@@ -53,9 +53,11 @@ Public Class YEW2553Tests
     <Fact>
     Public Sub OutputOnOverRangeSendsNothing()
         Using bench = Initialised()
-            bench.Form.InData.Text = "1.5"
-            bench.Click(bench.Form.YEW2553ON)
-            Assert.Equal({"レンジオーバー"}, bench.Messages)
+            For Each value As String In {"1.5", "-0.1"}
+                bench.Form.InData.Text = value
+                bench.Click(bench.Form.YEW2553ON)
+            Next
+            Assert.Equal({"レンジオーバー", "レンジオーバー"}, bench.Messages)
             Assert.Empty(bench.Log())
         End Using
     End Sub
