@@ -13,15 +13,17 @@ Friend Class GraphForm
         ' and fewer than four bytes draws nothing.
         For i = 0 To (DataNum - 3) Step 2
             linePoint(0).x = CInt(i / (DataNum - 2) * Me.IDP_GRAPH.Width)
-            ' Low byte comes first: bytes 0 and 128 give 32768, half of 65536, so y lands at
-            ' mid-height. Subtracting from Height puts zero at the bottom.
-            linePoint(0).y = Me.IDP_GRAPH.Height - ((wordData(i + 1) * 256) + wordData(i)) / 65536 * Me.IDP_GRAPH.Height
+            ' Low byte comes first, and the word is signed: flipping the high byte's sign bit maps
+            ' -32768 to 0 and a zero word to 32768, half of 65536, so y lands at mid-height.
+            ' Subtracting from Height puts the lowest value at the bottom.
+            linePoint(0).y = Me.IDP_GRAPH.Height - (((wordData(i + 1) Xor 128) * 256) + wordData(i)) / 65536 * Me.IDP_GRAPH.Height
 
             ' Dividing by DataNum - 2 puts the last sample at the right edge.
             linePoint(1).x = CInt(((i + 2) / (DataNum - 2)) * Me.IDP_GRAPH.Width)
-            linePoint(1).y = Me.IDP_GRAPH.Height - ((wordData(i + 3) * 256) + wordData(i + 2)) / 65536 * Me.IDP_GRAPH.Height
+            linePoint(1).y = Me.IDP_GRAPH.Height - (((wordData(i + 3) Xor 128) * 256) + wordData(i + 2)) / 65536 * Me.IDP_GRAPH.Height
             grph.DrawLine(pen, linePoint(0).x, linePoint(0).y, linePoint(1).x, linePoint(1).y)
         Next i
+        pen.Dispose()
 
         Me.IDS_MAX.Text = "データ数 [" & Str((DataNum / 2)) & "]個"
 
@@ -60,6 +62,9 @@ Friend Class GraphForm
 
         '波形を描く
         Call DrawGraph(grph)
+        solidBrush.Dispose()
+        pen.Dispose()
+        gridPen.Dispose()
 
     End Sub
 End Class

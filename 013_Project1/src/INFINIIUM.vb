@@ -170,11 +170,17 @@ Friend Class Infiniium
 		
 		'// データ受信準備 //
 		Stat = PCIGPIBAX.gptfrinit(GpAdrsBuf)
+		If Stat Then
+			MsgBox("gp_tfrinit() error [ERROR:" & Str(Stat) & "]", MsgBoxStyle.OkOnly, "Infiniium")
+			SetupDataTransfer = 5
+			Exit Function
+		End If
 		'// "#"の次にデータ数を格納するケタ数が入っている
 		Do 
 			Stat = PCIGPIBAX.gptfrins(1, buf(0))
 			' Both 0 and 24 are accepted here, but the bulk read below accepts only 24.
 			If (Stat <> 0) And (Stat <> 24) Then
+				PCIGPIBAX.gptfrend()
 				MsgBox("gp_tfrins() error [ERROR:" & Str(Stat) & "]", MsgBoxStyle.OkOnly, "Infiniium")
 				SetupDataTransfer = 2
 				Exit Function
@@ -187,6 +193,7 @@ Friend Class Infiniium
 		'// データ数を格納するバッファの数を取得 //
 		Stat = PCIGPIBAX.gptfrins(DigitNum, buf(0))
 		If (Stat <> 0) And (Stat <> 24) Then
+			PCIGPIBAX.gptfrend()
 			MsgBox("gp_tfrins() error [ERROR:" & Str(Stat) & "]", MsgBoxStyle.OkOnly, "Infiniium")
 			SetupDataTransfer = 3
 			Exit Function
@@ -210,6 +217,7 @@ Friend Class Infiniium
 		Stat = PCIGPIBAX.gptfrins(DataNum, wordData(0))
 		' Only 24 counts as success for the data read; 0 is treated as an error.
 		If Stat <> 24 Then
+			PCIGPIBAX.gptfrend()
 			MsgBox("gp_tfrins() error [ERROR:" & Str(Stat) & "]", MsgBoxStyle.OkOnly, "Infiniium")
 			SetupDataTransfer = 4
 			Exit Function
@@ -243,10 +251,11 @@ Friend Class Infiniium
 		' Step 2 walks byte pairs. If DataNum is odd, bi + 1 reaches DataNum, which is still
 		' inside wordData because it was ReDim'd with upper bound DataNum.
 		For bi = 0 To DataNum - 1 Step 2
-			' Each sample is two bytes, low byte first, as set by "WAVeform:BYTeorder LSBFirst".
-			' For example, low 52 and high 18 give 18*256+52 = 4660, so volts = (4660 - yRef) *
-			' yInc + yOrg.
-			wordVolts(i) = ((wordData(bi + 1) * 256 + wordData(bi)) - yRef) * yInc + yOrg
+			' Each sample is a signed word of two bytes, low byte first, as set by "WAVeform:BYTeorder
+			' LSBFirst". For example, low 52 and high 18 give 18*256+52 = 4660, so volts = (4660 -
+			' yRef) * yInc + yOrg. Flipping the high byte's sign bit and taking 32768 away gives the
+			' sign: low 24 and high 252 give -1000.
+			wordVolts(i) = (((wordData(bi + 1) Xor 128) * 256 + wordData(bi) - 32768) - yRef) * yInc + yOrg
 			i = i + 1
 		Next bi
 	End Sub

@@ -274,7 +274,8 @@ namespace PCIGPIBAX
             talker = n.Value;
             transfer = Reply(talker);
             transferAt = 0;
-            return transfer == null ? TimeOut : 0;
+            // Nothing to read shows only on the read, as with gpred.
+            return 0;
         }
 
         // Moves the next bytes of the reply into the caller's array, starting at buf.

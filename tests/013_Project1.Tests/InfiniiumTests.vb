@@ -2,8 +2,8 @@ Imports System.IO
 
 Public Class InfiniiumTests
     Private Const Infiniium As String = "Project1.Infiniium, Project1"
-    Private Shared ReadOnly Scope As String() = {"7|WAVeform:YINCrement?|1.0E-3", "7|WAVeform:YORigin?|0.0E+0", "7|WAVeform:YREFerence?|32768",
-        "7|WAVeform:DATA?|#800000008\x00\x80\xE8\x83\x18\x7C\xD0\x87"}
+    Private Shared ReadOnly Scope As String() = {"7|WAVeform:YINCrement?|1.0E-3", "7|WAVeform:YORigin?|0.0E+0", "7|WAVeform:YREFerence?|0",
+        "7|WAVeform:DATA?|#800000008\x00\x00\xE8\x03\x18\xFC\xD0\x07"}
 
     Private Function Initialised(ByVal ParamArray bus As String()) As Bench
         Return New Bench(Infiniium, bus).Initialised("IDB_INIT")
