@@ -413,6 +413,8 @@ Friend Class Form1
 			End If
 		End If
 		
+		redPen.Dispose()
+		bluePen.Dispose()
 		DrawGraph = 0
 	End Function
 	
@@ -577,6 +579,9 @@ Friend Class Form1
 		'   ポイントをセットする
 		'=========================================================
 		Call DrawGraph(grph)
+		brs.Dispose()
+		blackPen.Dispose()
+		grayPen.Dispose()
 	End Sub
 	
 	Private Sub IDP_BAR1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles IDP_BAR1.Paint
@@ -602,6 +607,7 @@ Friend Class Form1
 		rect.Width = IDP_BAR1.Width
 		rect.Height = IDP_BAR1.Height
 		grph.FillRectangle(brs, rect)
+		brs.Dispose()
 	End Sub
 	
 	Private Sub IDP_BAR2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles IDP_BAR2.Paint
@@ -627,5 +633,6 @@ Friend Class Form1
 		rect.Width = IDP_BAR2.Width
 		rect.Height = IDP_BAR2.Height
 		grph.FillRectangle(brs, rect)
+		brs.Dispose()
 	End Sub
 End Class
