@@ -112,6 +112,8 @@ Friend Class GraphForm
 		st_ten(1).x = CInt(t_time / 35 * IDP_VIEW.Width)
 		st_ten(1).y = IDP_VIEW.Height
 		grph.DrawLine(blue_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
+		orng_pen.Dispose()
+		blue_pen.Dispose()
 
 	End Sub
 
@@ -140,7 +142,7 @@ Friend Class GraphForm
 
 		'横線
 		For i = 1 To 8
-			grap.DrawLine(gray_pen, b_rect.X, CInt(b_rect.Height * i / 2), b_rect.Width, CInt(b_rect.Height * i / 2))
+			grap.DrawLine(gray_pen, b_rect.X, CInt(b_rect.Height * i / 8), b_rect.Width, CInt(b_rect.Height * i / 8))
 		Next 
 
 		'縦線
@@ -150,6 +152,9 @@ Friend Class GraphForm
 
 		'グラフ
 		DrawGraph(grap)
+		fill_br.Dispose()
+		black_pen.Dispose()
+		gray_pen.Dispose()
 
 	End Sub
 End Class

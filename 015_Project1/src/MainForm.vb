@@ -700,15 +700,16 @@ ERR_FUNC:
     End Function
 
     ''' <summary>
-    ''' Writes the query, then reads the reply into pBuf. The returned code comes from gpred, and 0
-    ''' means success. The reply is padded with NULs to bufLen, so callers compare only a prefix of
-    ''' it.
+    ''' Writes the query, then reads the reply into pBuf. The returned code comes from gpwrt when the
+    ''' write fails, else from gpred, and 0 means success. The reply is padded with NULs to bufLen,
+    ''' so callers compare only a prefix of it.
     ''' </summary>
     Private Function SendQuery(ByVal GpAdrs As String, ByVal Cmd As String, ByRef pBuf As String, ByVal bufLen As Integer) As Integer
         Dim ret As Integer
 
         '// 機器にコマンド送信、返信読み込み
         ret = PCIGPIBAX.gpwrt(GpAdrs, Cmd)
+        If ret <> 0 Then SendQuery = ret : Exit Function
         ' The buffer is rebuilt with exactly bufLen NUL characters before the read, so callers'
         ' 255-character buffers become 256 long and match the length handed to gpred.
         pBuf = New String(Chr(0), bufLen)
@@ -738,8 +739,8 @@ ERR_FUNC:
 
     '//ステータスバー表示
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
-        ' Static values survive between ticks. countflg is cleared only on the stop path, so the
-        ' start time is taken once per run.
+        ' Static values survive between ticks. countflg is cleared on the stop path and when a run
+        ' first sees RUN (startflg still 0), so the start time is taken once per run.
         Static startpoint As Integer
         Static countflg As Byte
         Dim ntime As Integer
@@ -792,6 +793,7 @@ ERR_FUNC:
                     End If
                 Else
                     '//スタート確認
+                    If startflg = 0 Then countflg = 0
                     startflg = 1
                     If countflg = 0 Then
                         '//スタートから時間をとる
