@@ -118,9 +118,9 @@ MyFileSave_Error:
 				Exit Sub
 			Else
 				
-				' Only a reply of exactly "0" gives the failure message; any other text counts as
-				' a pass.
-				If RxBuf <> "0" Then
+				' Only a reply of exactly "0", the self-test's pass code, counts as a pass; any
+				' other text gives the failure message.
+				If RxBuf = "0" Then
 					MsgBox("SELF TEST結果 = 【 正常 】です。")
 				Else
 					MsgBox("SELF TEST結果 = 【 異常 】です。", MsgBoxStyle.Critical)

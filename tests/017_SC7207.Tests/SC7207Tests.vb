@@ -39,11 +39,11 @@ Public Class SC7207Tests
     End Sub
 
     <Fact>
-    Public Sub SelfTestReportsFaultOnZeroElsePass()
+    Public Sub SelfTestReportsPassOnZeroElseFault()
         Using bench = Initialised(Counter)
             bench.Click(bench.Form.SelfTest)
             bench.Click(bench.Form.SelfTest)
-            Assert.Equal({"SELF TEST結果 = 【 異常 】です。", "SELF TEST結果 = 【 正常 】です。"}, bench.Messages)
+            Assert.Equal({"SELF TEST結果 = 【 正常 】です。", "SELF TEST結果 = 【 異常 】です。"}, bench.Messages)
         End Using
     End Sub
 
