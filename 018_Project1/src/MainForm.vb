@@ -394,9 +394,14 @@ quit:
 		System.Windows.Forms.Application.DoEvents()
 		
 		ErCode = PCIGPIBAX.gptfrinit(GpAdrsBuf)
+		If ErCode <> 0 Then
+			IDS_WAVESTATUS.Text = "PCIGPIBAX.gptfrinit() error: " & Str(ErCode)
+			GoTo Quit
+		End If
 		ErCode = PCIGPIBAX.gptfrins(2, RdBuf1(0))
 		' Code 24 is accepted here as well as 0, and the same holds for each gptfrins read below.
 		If (ErCode <> 0) And (ErCode <> 24) Then
+			PCIGPIBAX.gptfrend()
 			IDS_WAVESTATUS.Text = "PCIGPIBAX.gptfrins() error: " & Str(ErCode)
 			GoTo Quit
 		End If
@@ -406,6 +411,7 @@ quit:
 		sp = CInt(Val(Chr(RdBuf1(1)))) '2バイト目が数値情報の桁数を示す
 		ErCode = PCIGPIBAX.gptfrins(sp, RdBuf1(0))
 		If (ErCode <> 0) And (ErCode <> 24) Then
+			PCIGPIBAX.gptfrend()
 			IDS_WAVESTATUS.Text = "PCIGPIBAX.gptfrins() error: " & Str(ErCode)
 			GoTo Quit
 		End If
@@ -421,6 +427,7 @@ quit:
 		ReDim DataBuf2(DataLen + 1)
 		ErCode = PCIGPIBAX.gptfrins(DataLen + 1, DataBuf1(0)) '; 速2500bytes + "CrLf" = 2502bytes
 		If (ErCode <> 0) And (ErCode <> 24) Then
+			PCIGPIBAX.gptfrend()
 			IDS_WAVESTATUS.Text = "PCIGPIBAX.gptfrins() error: " & Str(ErCode)
 			GoTo Quit
 		End If
@@ -456,8 +463,8 @@ quit:
 		Dim ErCode, ReadCode As Integer
 		ErCode = PCIGPIBAX.gpwrt(GpAdrs, Cmd)
 		If ErCode <> 0 Then
-			' On a write failure the read is skipped and the write code less one is returned.
-			SendQuery = ErCode - 1
+			' On a write failure the read is skipped and the write code is returned.
+			SendQuery = ErCode
 			Exit Function
 		End If
 		
@@ -469,7 +476,7 @@ quit:
 		Dim ErCode, ReadCode As Integer
 		ErCode = PCIGPIBAX.gpwrt(GpAdrs, Cmd)
 		If ErCode <> 0 Then
-			SendQueryforBinary = ErCode - 1
+			SendQueryforBinary = ErCode
 			Exit Function
 		End If
 		
