@@ -35,6 +35,7 @@ Friend Class GraphForm
 			point(1).y = IDP_GRAPH.Height / 2 - DataBuf2(i + 1) / 100 * IDP_GRAPH.Height / 2
 			grph.DrawLine(pen, point(0).x, point(0).y, point(1).x, point(1).y)
 		Next i
+		pen.Dispose()
 	End Sub
 	
 	'Прорисовка графика
@@ -77,6 +78,9 @@ Friend Class GraphForm
 		
 		' The series are drawn last so they sit above the background and grid.
 		Call DrawGraph(MyGraphics)
+		SolidBrush1.Dispose()
+		PrimaryPen.Dispose()
+		SecondPen.Dispose()
 		
 	End Sub
 End Class

@@ -86,7 +86,8 @@ Friend Class MainForm
     End Sub
 
     Private Sub IDB_CSVSAVE_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles IDB_CSVSAVE.Click
-        ' Any error in this handler, including a failed open, ends the save without a message.
+        ' Any error in this handler, including a failed open, closes the file and ends the save
+        ' with a message.
         On Error GoTo IDB_CSVSAVE_ClickError
         Dim wPath As String
         Dim Buf As String
@@ -130,6 +131,8 @@ Friend Class MainForm
 
         Exit Sub
 IDB_CSVSAVE_ClickError:
+        FileClose(1)
+        MsgBox(Err.Description, MsgBoxStyle.Critical, "データ保存")
     End Sub
 
     ''' <summary>
@@ -158,8 +161,7 @@ IDB_CSVSAVE_ClickError:
             '*** AT Command
             PCIGPIBAX.gpcli() 'IFC command transmiter
             PCIGPIBAX.gpren() 'REN set true
-            ' The clear goes to the fixed address "10", not to GpAdrsBuf.
-            rc = PCIGPIBAX.gpclr("10")
+            rc = PCIGPIBAX.gpclr(GpAdrsBuf)
             If rc <> 0 Then
                 MsgBox("PCIGPIBAX.gpclr() error: " & Str(rc), MsgBoxStyle.OkOnly, "初期化")
                 Exit Sub
@@ -601,9 +603,9 @@ IDB_CSVSAVE_ClickError:
         '*** 送信
         rc = PCIGPIBAX.gpwrt(GpAdrs, Cmd)
         If rc <> 0 Then
-            ' A write failure returns the write code minus one and skips the read, so the caller's
-            ' buffer keeps its padding. For example, write code 5 returns 4.
-            ans = rc - 1
+            ' A write failure returns the write code and skips the read, so the caller's buffer
+            ' keeps its padding.
+            ans = rc
             SendQuery = ans
             Exit Function
         End If
@@ -621,7 +623,7 @@ IDB_CSVSAVE_ClickError:
         '*** 送信
         rc = PCIGPIBAX.gpwrt(GpAdrs, Cmd)
         If rc <> 0 Then
-            ans = rc - 1
+            ans = rc
             SendQueryforBinary = ans
             Exit Function
         End If

@@ -118,9 +118,14 @@ Public Class MainFormTests
     Public Sub CsvSaveWritesBothChannelsPerAddress()
         Using bench = Initialised(Scope)
             bench.Click(bench.Form.IDB_WAVE)
+            bench.Form.IDE_STATADRS.Text = "x"
             bench.ClickAndAnswer(bench.Form.IDB_CSVSAVE, bench.Form.CommonDialog1Save, True)
             Dim saved As String = bench.Form.CommonDialog1Save.FileName
             Try
+                Assert.Single(bench.Messages)
+                File.Delete(saved)
+                bench.Form.IDE_STATADRS.Text = "24"
+                bench.ClickAndAnswer(bench.Form.IDB_CSVSAVE, bench.Form.CommonDialog1Save, True)
                 Assert.Equal({"Address,CH1,CH2", "24,16,1", "25,32,2", "26,-16,3", "27,-128,-1"}, File.ReadAllLines(saved))
             Finally
                 File.Delete(saved)
