@@ -386,6 +386,7 @@ ErrExit:
 		Dim RecvValue As String
 		Dim i As Short
 		Dim Response As Short
+		Dim PollStart As Integer
 		
 		'横河7651に出力コマンド送信
 		status = PCIGPIBAX.gpwrt(GpAdrsBuf, "OD")
@@ -395,11 +396,12 @@ ErrExit:
 		End If
 		
 		statusbuf(0) = 0
-		' Polls until the status byte equals 65, with no limit on tries. Only a failed poll exits
+		' Polls until the status byte equals 65, for at most 5 seconds. A failed poll exits
 		' early.
+		PollStart = Environment.TickCount
 		Do While statusbuf(0) <> 65
 			status = PCIGPIBAX.gprds(GpAdrsBuf, statusbuf(0))
-			If status <> 0 Then
+			If status <> 0 Or Environment.TickCount - PollStart > 5000 Then
 				Msg = "横河7651からｽﾃｰﾀｽﾊﾞｲﾄ受信ｴﾗｰ"
 				GoTo ErrExit
 			End If
@@ -436,6 +438,7 @@ ErrExit:
 		Exit Function
 		
 ErrExit: 
+		RecvTimer.Enabled = False
 		Response = MsgBox(Msg, MsgBoxStyle.Critical, "ﾌﾟﾛｸﾞﾗﾑ実行")
 		GetDataFromYG7651 = -1
 		Exit Function
@@ -452,7 +455,7 @@ ErrExit:
         Dim i As Integer
 
         ' With one point the loop below is empty, so nothing is drawn.
-        If DataCount = 0 Then Exit Sub
+        If DataCount = 0 Then pen1.Dispose() : Exit Sub
 
         For i = 0 To DataCount - 2
             Points(0).x = CInt(i / Totalcnt * GraphRect1.Width)
@@ -464,6 +467,7 @@ ErrExit:
             ' 点 Points(0) から Points(1) まで、黄色の線を引く
             g.DrawLine(pen1, Points(0).x, Points(0).y, Points(1).x, Points(1).y)
         Next
+        pen1.Dispose()
 
 	End Sub
 End Class

@@ -85,6 +85,12 @@ Public Class CtrlFormTests
             Assert.False(bench.Form.RecvTimer.Enabled)
             Assert.Equal(0, bench.Form.RunFlag)
         End Using
+        Using bench = Initialised("1|SPOLL|1")
+            bench.Click(bench.Form.ComdOutStart)
+            bench.WaitUntil(Function() bench.Messages.Count > 0)
+            Assert.Equal({"横河7651からｽﾃｰﾀｽﾊﾞｲﾄ受信ｴﾗｰ"}, bench.Messages)
+            Assert.False(bench.Form.RecvTimer.Enabled)
+        End Using
     End Sub
 
     <Fact>
