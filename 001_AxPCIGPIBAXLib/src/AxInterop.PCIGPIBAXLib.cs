@@ -45,9 +45,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpcardinfo", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpcardinfo(ref pSlotNo, ref pIOBase, ref pIrqNo);
-           
-            return returnObject;
+            return this.ocx.gpcardinfo(ref pSlotNo, ref pIOBase, ref pIrqNo);
         }
         
         public virtual int gpinit(short gpAdrs, short iOBase, short irqNo)
@@ -56,9 +54,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpinit", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpinit(gpAdrs, iOBase, irqNo);
-           
-            return returnObject;
+            return this.ocx.gpinit(gpAdrs, iOBase, irqNo);
         }
         
         public virtual int gpcli()
@@ -67,9 +63,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpcli", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpcli();
-           
-            return returnObject;
+            return this.ocx.gpcli();
         }
         
         public virtual int gpren()
@@ -78,9 +72,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpren", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpren();
-           
-            return returnObject;
+            return this.ocx.gpren();
         }
         
         public virtual int gpclr(string adrs)
@@ -89,9 +81,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpclr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpclr(adrs);
-           
-            return returnObject;
+            return this.ocx.gpclr(adrs);
         }
         
         public virtual int gpmyadr()
@@ -100,9 +90,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpmyadr", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpmyadr();
-           
-            return returnObject;
+            return this.ocx.gpmyadr();
         }
         
         public virtual int gpwrt(string adrs, string buf)
@@ -111,9 +99,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpwrt", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpwrt(adrs, buf);
-           
-            return returnObject;
+            return this.ocx.gpwrt(adrs, buf);
         }
         
         public virtual void gpwait(int waitSecTime)
@@ -131,9 +117,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gptrg", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gptrg(adrs);
-           
-            return returnObject;
+            return this.ocx.gptrg(adrs);
         }
         
         public virtual int gpwsrq(int waitTime)
@@ -142,9 +126,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpwsrq", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpwsrq(waitTime);
-           
-            return returnObject;
+            return this.ocx.gpwsrq(waitTime);
         }
         
         public virtual int gpwsrqb(int waitTime)
@@ -153,9 +135,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpwsrqb", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpwsrqb(waitTime);
-           
-            return returnObject;
+            return this.ocx.gpwsrqb(waitTime);
         }
         
         public virtual int gprds(string adrs, ref short status_byte)
@@ -164,9 +144,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gprds", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gprds(adrs, ref status_byte);
-           
-            return returnObject;
+            return this.ocx.gprds(adrs, ref status_byte);
         }
         
         public virtual int gprds1(string adrs, ref short status_byte)
@@ -175,9 +153,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gprds1", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gprds1(adrs, ref status_byte);
-           
-            return returnObject;
+            return this.ocx.gprds1(adrs, ref status_byte);
         }
         
         /// <summary>
@@ -190,9 +166,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpred", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpred(adrs, ref buf, bufLen);
-           
-            return returnObject;
+            return this.ocx.gpred(adrs, ref buf, bufLen);
         }
         
         public virtual int gpred1(ref string buf, int bufLen)
@@ -201,9 +175,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpred1", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpred1(ref buf, bufLen);
-           
-            return returnObject;
+            return this.ocx.gpred1(ref buf, bufLen);
         }
         
         public virtual int gpred2(string adrs, ref string buf, int bufLen)
@@ -212,9 +184,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpred2", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpred2(adrs, ref buf, bufLen);
-           
-            return returnObject;
+            return this.ocx.gpred2(adrs, ref buf, bufLen);
         }
         
         public virtual int gpredrst()
@@ -223,9 +193,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpredrst", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpredrst();
-           
-            return returnObject;
+            return this.ocx.gpredrst();
         }
         
         /// <summary>
@@ -238,9 +206,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpsrq", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpsrq(hWnd, srqMode);
-           
-            return returnObject;
+            return this.ocx.gpsrq(hWnd, srqMode);
         }
         
         public virtual int gplcl(string adrs)
@@ -249,9 +215,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gplcl", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gplcl(adrs);
-           
-            return returnObject;
+            return this.ocx.gplcl(adrs);
         }
         
         public virtual int gpllo()
@@ -260,9 +224,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpllo", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpllo();
-           
-            return returnObject;
+            return this.ocx.gpllo();
         }
         
         public virtual int gptmout(int secTime)
@@ -271,9 +233,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gptmout", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gptmout(secTime);
-           
-            return returnObject;
+            return this.ocx.gptmout(secTime);
         }
         
         public virtual int gpdelay(int usecTime)
@@ -282,9 +242,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpdelay", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpdelay(usecTime);
-           
-            return returnObject;
+            return this.ocx.gpdelay(usecTime);
         }
         
         public virtual int gpsetdelay(int delayTime)
@@ -293,9 +251,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpsetdelay", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpsetdelay(delayTime);
-           
-            return returnObject;
+            return this.ocx.gpsetdelay(delayTime);
         }
         
         public virtual int gpcount()
@@ -304,9 +260,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpcount", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpcount();
-           
-            return returnObject;
+            return this.ocx.gpcount();
         }
         
         public virtual int gpdelm(string mode, int dlm)
@@ -315,9 +269,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpdelm", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpdelm(mode, dlm);
-           
-            return returnObject;
+            return this.ocx.gpdelm(mode, dlm);
         }
         
         public virtual void gpstrtodbl(ref short bPoint, ref double val)
@@ -329,19 +281,13 @@ namespace AxPCIGPIBAXLib
             this.ocx.gpstrtodbl(ref bPoint, ref val);
         }
         
-        /// <summary>
-        /// The control returns a float, widened here to double; the widening is exact, so no
-        /// precision is added or lost.
-        /// </summary>
         public virtual double gpstrtoflt(ref short bPoint, ref float val)
         {
             if ((this.ocx == null))
             {
                 throw new AxHost.InvalidActiveXStateException("gpstrtoflt", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            double returnObject = ((double)(this.ocx.gpstrtoflt(ref bPoint, ref val)));
-           
-            return returnObject;
+            return this.ocx.gpstrtoflt(ref bPoint, ref val);
         }
         
         /// <summary>
@@ -355,9 +301,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gptfrout", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gptfrout(adrs, bufLen, ref buf);
-           
-            return returnObject;
+            return this.ocx.gptfrout(adrs, bufLen, ref buf);
         }
         
         public virtual int gptfroutunt(string adrs, int bufLen, ref short buf)
@@ -366,9 +310,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gptfroutunt", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gptfroutunt(adrs, bufLen, ref buf);
-           
-            return returnObject;
+            return this.ocx.gptfroutunt(adrs, bufLen, ref buf);
         }
         
         /// <summary>
@@ -380,9 +322,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gptfrin", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gptfrin(adrs, bufLen, ref buf);
-           
-            return returnObject;
+            return this.ocx.gptfrin(adrs, bufLen, ref buf);
         }
         
         public virtual int gptfrinit(string adrs)
@@ -391,9 +331,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gptfrinit", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gptfrinit(adrs);
-           
-            return returnObject;
+            return this.ocx.gptfrinit(adrs);
         }
         
         public virtual int gptfrins(int bufLen, ref short buf)
@@ -402,9 +340,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gptfrins", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gptfrins(bufLen, ref buf);
-           
-            return returnObject;
+            return this.ocx.gptfrins(bufLen, ref buf);
         }
         
         public virtual void gptfrend()
@@ -422,9 +358,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpwtb", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpwtb(buf);
-           
-            return returnObject;
+            return this.ocx.gpwtb(buf);
         }
         
         public virtual int gpsrqcheck()
@@ -433,9 +367,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpsrqcheck", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpsrqcheck();
-           
-            return returnObject;
+            return this.ocx.gpsrqcheck();
         }
         
         public virtual int gpwrtd(string buf, int bufLen)
@@ -444,9 +376,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpwrtd", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpwrtd(buf, bufLen);
-           
-            return returnObject;
+            return this.ocx.gpwrtd(buf, bufLen);
         }
         
         public virtual int gptfroutd(int bufLen, ref short buf)
@@ -455,9 +385,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gptfroutd", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gptfroutd(bufLen, ref buf);
-           
-            return returnObject;
+            return this.ocx.gptfroutd(bufLen, ref buf);
         }
         
         public virtual int gpredd(ref string buf, int bufLen)
@@ -466,9 +394,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpredd", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpredd(ref buf, bufLen);
-           
-            return returnObject;
+            return this.ocx.gpredd(ref buf, bufLen);
         }
         
         public virtual int gpredah(string adrs, ref string buf, int bufLen)
@@ -477,9 +403,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpredah", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpredah(adrs, ref buf, bufLen);
-           
-            return returnObject;
+            return this.ocx.gpredah(adrs, ref buf, bufLen);
         }
         
         /// <summary>
@@ -492,9 +416,7 @@ namespace AxPCIGPIBAXLib
             {
                 throw new AxHost.InvalidActiveXStateException("gpfindlstn", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnObject = this.ocx.gpfindlstn(ref adrs, adrsLen);
-           
-            return returnObject;
+            return this.ocx.gpfindlstn(ref adrs, adrsLen);
         }
         
         public virtual void AboutBox()
