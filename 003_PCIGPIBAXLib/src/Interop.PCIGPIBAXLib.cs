@@ -3,7 +3,6 @@ namespace PCIGPIBAXLib
 	using System;
 	using System.Runtime.CompilerServices;
 	using System.Runtime.InteropServices;
-	using ComTypes = System.Runtime.InteropServices.ComTypes;
 
 	/// <summary>
 	/// Event sink registered with the control's connection point; the control calls OnEventMsg on

@@ -1,5 +1,4 @@
 namespace PCIGPIBAXLib {
-    using PCIGPIBAXLib;
     using System;
     using System.Collections;
     using System.Reflection;
@@ -17,7 +16,7 @@ namespace PCIGPIBAXLib {
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pConnectionPoint = null;
             Guid g = new Guid(new byte[] {0xef, 0x84, 0x85, 0xeb, 0x38, 0x5c, 0x62, 0x4d, 0xaf, 0xc4, 0x7f, 0x33, 0x68, 0xf0, 0xe7, 0x78});
             m_ConnectionPointContainer.FindConnectionPoint(ref g, out pConnectionPoint);
-            m_ConnectionPoint = ( System.Runtime.InteropServices.ComTypes.IConnectionPoint) pConnectionPoint;
+            m_ConnectionPoint = pConnectionPoint;
             m_aEventSinkHelpers = new ArrayList();
         }
         public void add_OnEventMsg(_DPCIGPIBAXEvents_OnEventMsgEventHandler handler) {
