@@ -58,19 +58,19 @@ namespace MSDBCtls
 		/// Each event method below does nothing when its delegate is null, so an event with no
 		/// handler attached is simply ignored.
 		/// </summary>
-		public void Click(short a)
+		public void Click(short Area)
 		{
 			if (m_ClickDelegate != null)
 			{
-				m_ClickDelegate(a);
+				m_ClickDelegate(Area);
 			}
 		}
 
-		public void DblClick(short a)
+		public void DblClick(short Area)
 		{
 			if (m_DblClickDelegate != null)
 			{
-				m_DblClickDelegate(a);
+				m_DblClickDelegate(Area);
 			}
 		}
 
@@ -78,51 +78,51 @@ namespace MSDBCtls
 		/// Parameters passed by ref keep the handler's changes, so a handler can alter the value
 		/// the control sees after the call.
 		/// </summary>
-		public void KeyDown(ref short a, short b)
+		public void KeyDown(ref short KeyCode, short Shift)
 		{
 			if (m_KeyDownDelegate != null)
 			{
-				m_KeyDownDelegate(ref a, b);
+				m_KeyDownDelegate(ref KeyCode, Shift);
 			}
 		}
 
-		public void KeyPress(ref short a)
+		public void KeyPress(ref short KeyAscii)
 		{
 			if (m_KeyPressDelegate != null)
 			{
-				m_KeyPressDelegate(ref a);
+				m_KeyPressDelegate(ref KeyAscii);
 			}
 		}
 
-		public void KeyUp(ref short a, short b)
+		public void KeyUp(ref short KeyCode, short Shift)
 		{
 			if (m_KeyUpDelegate != null)
 			{
-				m_KeyUpDelegate(ref a, b);
+				m_KeyUpDelegate(ref KeyCode, Shift);
 			}
 		}
 
-		public void MouseDown(short a, short b, int c, int d)
+		public void MouseDown(short Button, short Shift, int x, int y)
 		{
 			if (m_MouseDownDelegate != null)
 			{
-				m_MouseDownDelegate(a, b, c, d);
+				m_MouseDownDelegate(Button, Shift, x, y);
 			}
 		}
 
-		public void MouseMove(short a, short b, int c, int d)
+		public void MouseMove(short Button, short Shift, int x, int y)
 		{
 			if (m_MouseMoveDelegate != null)
 			{
-				m_MouseMoveDelegate(a, b, c, d);
+				m_MouseMoveDelegate(Button, Shift, x, y);
 			}
 		}
 
-		public void MouseUp(short a, short b, int c, int d)
+		public void MouseUp(short Button, short Shift, int x, int y)
 		{
 			if (m_MouseUpDelegate != null)
 			{
-				m_MouseUpDelegate(a, b, c, d);
+				m_MouseUpDelegate(Button, Shift, x, y);
 			}
 		}
 
@@ -138,51 +138,51 @@ namespace MSDBCtls
 		/// The drag-and-drop events pass the data object and the remaining arguments by ref, so a
 		/// handler's changes to them reach the control.
 		/// </summary>
-		public void OLEStartDrag(ref DataObject a, ref int b)
+		public void OLEStartDrag(ref DataObject Data, ref int AllowedEffects)
 		{
 			if (m_OLEStartDragDelegate != null)
 			{
-				m_OLEStartDragDelegate(ref a, ref b);
+				m_OLEStartDragDelegate(ref Data, ref AllowedEffects);
 			}
 		}
 
-		public void OLEGiveFeedback(ref int a, ref bool b)
+		public void OLEGiveFeedback(ref int Effect, ref bool DefaultCursors)
 		{
 			if (m_OLEGiveFeedbackDelegate != null)
 			{
-				m_OLEGiveFeedbackDelegate(ref a, ref b);
+				m_OLEGiveFeedbackDelegate(ref Effect, ref DefaultCursors);
 			}
 		}
 
-		public void OLESetData(ref DataObject a, ref short b)
+		public void OLESetData(ref DataObject Data, ref short DataFormat)
 		{
 			if (m_OLESetDataDelegate != null)
 			{
-				m_OLESetDataDelegate(ref a, ref b);
+				m_OLESetDataDelegate(ref Data, ref DataFormat);
 			}
 		}
 
-		public void OLECompleteDrag(ref int a)
+		public void OLECompleteDrag(ref int Effect)
 		{
 			if (m_OLECompleteDragDelegate != null)
 			{
-				m_OLECompleteDragDelegate(ref a);
+				m_OLECompleteDragDelegate(ref Effect);
 			}
 		}
 
-		public void OLEDragOver(ref DataObject a, ref int b, ref short c, ref short d, ref float e, ref float f, ref short g)
+		public void OLEDragOver(ref DataObject Data, ref int Effect, ref short Button, ref short Shift, ref float x, ref float y, ref short State)
 		{
 			if (m_OLEDragOverDelegate != null)
 			{
-				m_OLEDragOverDelegate(ref a, ref b, ref c, ref d, ref e, ref f, ref g);
+				m_OLEDragOverDelegate(ref Data, ref Effect, ref Button, ref Shift, ref x, ref y, ref State);
 			}
 		}
 
-		public void OLEDragDrop(ref DataObject a, ref int b, ref short c, ref short d, ref float e, ref float f)
+		public void OLEDragDrop(ref DataObject Data, ref int Effect, ref short Button, ref short Shift, ref float x, ref float y)
 		{
 			if (m_OLEDragDropDelegate != null)
 			{
-				m_OLEDragDropDelegate(ref a, ref b, ref c, ref d, ref e, ref f);
+				m_OLEDragDropDelegate(ref Data, ref Effect, ref Button, ref Shift, ref x, ref y);
 			}
 		}
 	}
