@@ -16,14 +16,14 @@ Friend Class GraphForm
 
 		Dim step_prm(8) As STEP_PARAM				'ステップパラメータ
 		Dim st_ten(2) As POINTAPI							'ステップ座標
-		Dim orng_pen As Pen, blue_pen As Pen
+		Dim step_pen As Pen, time_pen As Pen
 		Dim t_time As Double, t_curr As Double				'現在の時間、現在の電流
 		Dim i As Integer
 
 
 
-		orng_pen = New Pen(Color.Blue, 2)
-		blue_pen = New Pen(Color.Yellow, 2)
+		step_pen = New Pen(Color.Blue, 2)
+		time_pen = New Pen(Color.Yellow, 2)
 
 
 		'パラメータワーク生成
@@ -58,7 +58,7 @@ Friend Class GraphForm
 				' otherwise one slanted line ramps from the previous point.
 				st_ten(1).x = CInt(t_time / 35 * IDP_VIEW.Width)
 				st_ten(1).y = CInt(IDP_VIEW.Height - t_curr / 1 * IDP_VIEW.Height)
-				grph.DrawLine(orng_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
+				grph.DrawLine(step_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
 				st_ten(0).x = st_ten(1).x
 				st_ten(0).y = st_ten(1).y
 
@@ -68,7 +68,7 @@ Friend Class GraphForm
 			t_time = t_time + step_prm(i).tim
 			st_ten(1).x = CInt(t_time / 35 * IDP_VIEW.Width)
 			st_ten(1).y = CInt(IDP_VIEW.Height - t_curr / 1 * IDP_VIEW.Height)
-			grph.DrawLine(orng_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
+			grph.DrawLine(step_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
 
 			st_ten(0).x = st_ten(1).x
 			st_ten(0).y = st_ten(1).y
@@ -84,7 +84,7 @@ Friend Class GraphForm
 			If step_prm(i + 3).ramp = 0 Then
 				st_ten(1).x = CInt(t_time / 35 * IDP_VIEW.Width)
 				st_ten(1).y = CInt(IDP_VIEW.Height - t_curr / 1 * IDP_VIEW.Height)
-				grph.DrawLine(orng_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
+				grph.DrawLine(step_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
 				st_ten(0).x = st_ten(1).x
 				st_ten(0).y = st_ten(1).y
 
@@ -93,7 +93,7 @@ Friend Class GraphForm
 			t_time = t_time + step_prm(i + 3).tim
 			st_ten(1).x = CInt(t_time / 35 * IDP_VIEW.Width)
 			st_ten(1).y = CInt(IDP_VIEW.Height - t_curr / 1 * IDP_VIEW.Height)
-			grph.DrawLine(orng_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
+			grph.DrawLine(step_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
 
 			st_ten(0).x = st_ten(1).x
 			st_ten(0).y = st_ten(1).y
@@ -102,18 +102,18 @@ Friend Class GraphForm
 
 		' This drops from the last point to zero current at the final time.
 		st_ten(1).y = IDP_VIEW.Height
-		grph.DrawLine(orng_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
+		grph.DrawLine(step_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
 
 		' g_time is divided by 1000 before being placed on the seconds scale.
-		t_time = CDbl(g_time / 1000)
+		t_time = g_time / 1000
 
 		st_ten(0).x = CInt(t_time / 35 * IDP_VIEW.Width)
 		st_ten(0).y = 0
 		st_ten(1).x = CInt(t_time / 35 * IDP_VIEW.Width)
 		st_ten(1).y = IDP_VIEW.Height
-		grph.DrawLine(blue_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
-		orng_pen.Dispose()
-		blue_pen.Dispose()
+		grph.DrawLine(time_pen, st_ten(0).x, st_ten(0).y, st_ten(1).x, st_ten(1).y)
+		step_pen.Dispose()
+		time_pen.Dispose()
 
 	End Sub
 
