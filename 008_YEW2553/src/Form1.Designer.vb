@@ -22,7 +22,7 @@ Partial Class Form1
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.Frame5 = New System.Windows.Forms.GroupBox
-        Me.SweeoDown = New System.Windows.Forms.RadioButton
+        Me.SweepDown = New System.Windows.Forms.RadioButton
         Me.SweepUp = New System.Windows.Forms.RadioButton
         Me.SweepOFF = New System.Windows.Forms.Button
         Me.SweepON = New System.Windows.Forms.Button
@@ -41,7 +41,7 @@ Partial Class Form1
         Me.Sweep10mV = New System.Windows.Forms.RadioButton
         Me.Label10 = New System.Windows.Forms.Label
         Me.Label9 = New System.Windows.Forms.Label
-        Me.Cansel = New System.Windows.Forms.Button
+        Me.Cancel = New System.Windows.Forms.Button
         Me.InData = New System.Windows.Forms.TextBox
         Me.YEW2553ON = New System.Windows.Forms.Button
         Me.YEW2553OFF = New System.Windows.Forms.Button
@@ -85,7 +85,7 @@ Partial Class Form1
         'Frame5
         '
         Me.Frame5.BackColor = System.Drawing.SystemColors.Control
-        Me.Frame5.Controls.Add(Me.SweeoDown)
+        Me.Frame5.Controls.Add(Me.SweepDown)
         Me.Frame5.Controls.Add(Me.SweepUp)
         Me.Frame5.ForeColor = System.Drawing.SystemColors.ControlText
         Me.Frame5.Location = New System.Drawing.Point(240, 304)
@@ -96,19 +96,19 @@ Partial Class Form1
         Me.Frame5.TabStop = False
         Me.Frame5.Text = "スイープ方向設定"
         '
-        'SweeoDown
+        'SweepDown
         '
-        Me.SweeoDown.BackColor = System.Drawing.SystemColors.Control
-        Me.SweeoDown.Cursor = System.Windows.Forms.Cursors.Default
-        Me.SweeoDown.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.SweeoDown.Location = New System.Drawing.Point(96, 16)
-        Me.SweeoDown.Name = "SweeoDown"
-        Me.SweeoDown.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.SweeoDown.Size = New System.Drawing.Size(97, 17)
-        Me.SweeoDown.TabIndex = 48
-        Me.SweeoDown.TabStop = True
-        Me.SweeoDown.Text = "ｽｲｰﾌﾟDOWN"
-        Me.SweeoDown.UseVisualStyleBackColor = False
+        Me.SweepDown.BackColor = System.Drawing.SystemColors.Control
+        Me.SweepDown.Cursor = System.Windows.Forms.Cursors.Default
+        Me.SweepDown.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.SweepDown.Location = New System.Drawing.Point(96, 16)
+        Me.SweepDown.Name = "SweepDown"
+        Me.SweepDown.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.SweepDown.Size = New System.Drawing.Size(97, 17)
+        Me.SweepDown.TabIndex = 48
+        Me.SweepDown.TabStop = True
+        Me.SweepDown.Text = "ｽｲｰﾌﾟDOWN"
+        Me.SweepDown.UseVisualStyleBackColor = False
         '
         'SweepUp
         '
@@ -366,18 +366,18 @@ Partial Class Form1
         Me.Label9.TabIndex = 36
         Me.Label9.Text = "電圧ﾚﾝｼﾞ設定"
         '
-        'Cansel
+        'Cancel
         '
-        Me.Cansel.BackColor = System.Drawing.SystemColors.Control
-        Me.Cansel.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Cansel.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Cansel.Location = New System.Drawing.Point(376, 440)
-        Me.Cansel.Name = "Cansel"
-        Me.Cansel.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Cansel.Size = New System.Drawing.Size(73, 25)
-        Me.Cansel.TabIndex = 26
-        Me.Cansel.Text = "終了"
-        Me.Cansel.UseVisualStyleBackColor = False
+        Me.Cancel.BackColor = System.Drawing.SystemColors.Control
+        Me.Cancel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Cancel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Cancel.Location = New System.Drawing.Point(376, 440)
+        Me.Cancel.Name = "Cancel"
+        Me.Cancel.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Cancel.Size = New System.Drawing.Size(73, 25)
+        Me.Cancel.TabIndex = 26
+        Me.Cancel.Text = "終了"
+        Me.Cancel.UseVisualStyleBackColor = False
         '
         'InData
         '
@@ -793,7 +793,7 @@ Partial Class Form1
         Me.Controls.Add(Me.SweepInputData)
         Me.Controls.Add(Me.Frame4)
         Me.Controls.Add(Me.Frame3)
-        Me.Controls.Add(Me.Cansel)
+        Me.Controls.Add(Me.Cancel)
         Me.Controls.Add(Me.InData)
         Me.Controls.Add(Me.YEW2553ON)
         Me.Controls.Add(Me.YEW2553OFF)
@@ -830,7 +830,7 @@ Partial Class Form1
 
     End Sub
     Public ToolTip1 As System.Windows.Forms.ToolTip
-    Public WithEvents SweeoDown As System.Windows.Forms.RadioButton
+    Public WithEvents SweepDown As System.Windows.Forms.RadioButton
     Public WithEvents SweepUp As System.Windows.Forms.RadioButton
     Public WithEvents Frame5 As System.Windows.Forms.GroupBox
     Public WithEvents SweepOFF As System.Windows.Forms.Button
@@ -850,7 +850,7 @@ Partial Class Form1
     Public WithEvents Label10 As System.Windows.Forms.Label
     Public WithEvents Label9 As System.Windows.Forms.Label
     Public WithEvents Frame3 As System.Windows.Forms.GroupBox
-    Public WithEvents Cansel As System.Windows.Forms.Button
+    Public WithEvents Cancel As System.Windows.Forms.Button
     Public WithEvents InData As System.Windows.Forms.TextBox
     Public WithEvents YEW2553ON As System.Windows.Forms.Button
     Public WithEvents YEW2553OFF As System.Windows.Forms.Button

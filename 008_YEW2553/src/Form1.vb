@@ -216,7 +216,7 @@ Friend Class Form1
 	End Sub
 	
 	
-	Private Sub Cansel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cansel.Click
+	Private Sub Cancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cancel.Click
 		
 		'各バスラインをＬＯにする
         Status = PCIGPIBAX.gplcl("")
@@ -364,7 +364,7 @@ Friend Class Form1
 				' S10000 is full-scale count on every range, so an up sweep starts from the range
 				' maximum. SVal shows the same value in the range's own unit.
 				szBuf = "S10000"
-			Case SweeoDown.Checked
+			Case SweepDown.Checked
 				SweepEndData.Text = CStr(EVal)
 				szInst = "C2"
 				' A down sweep sends no new setting and starts from the value already set above.

@@ -76,7 +76,7 @@ Public Class YEW2553Tests
             bench.Click(bench.Form.SweepON)
             Assert.Equal({"gpwrt 4 V3P0S01000O0", "gptrg 4", "gpwrt 4 O1", "gptrg 4", "gpwrt 4 S10000R1C1", "gptrg 4"}, bench.Log())
             Assert.Equal("10", bench.Form.SweepEndData.Text)
-            bench.Form.SweeoDown.Checked = True
+            bench.Form.SweepDown.Checked = True
             bench.Click(bench.Form.SweepON)
             Assert.Equal("gpwrt 4 R1C2", bench.Log()(4))
             Assert.Equal("0", bench.Form.SweepEndData.Text)
@@ -94,7 +94,7 @@ Public Class YEW2553Tests
     <Fact>
     Public Sub EndReturnsToLocalAndCloses()
         Using bench As New Bench(YEW2553, Source)
-            bench.Click(bench.Form.Cansel)
+            bench.Click(bench.Form.Cancel)
             Assert.Equal({"gplcl "}, bench.Log())
             Assert.False(bench.Form.Visible)
         End Using
