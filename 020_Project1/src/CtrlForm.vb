@@ -284,7 +284,7 @@ ErrExit:
 	
 	Private Function SetProgToYG7651() As Short
 		Dim Totalt As Double
-		Dim srt As New VB6.FixedLengthString(32)
+		Dim IntervalComd As New VB6.FixedLengthString(32)
 		Dim volt As New VB6.FixedLengthString(16)
 		
 		Dim i As Double
@@ -292,8 +292,8 @@ ErrExit:
 		Dim Response As Short
 		
 		' The interval text is built here but is sent only after PRE closes the program.
-		srt.Value = VB6.Format(SampFreq, "0.000000")
-		srt.Value = "PI" & srt.Value
+		IntervalComd.Value = VB6.Format(SampFreq, "0.000000")
+		IntervalComd.Value = "PI" & IntervalComd.Value
 		
 		'横河7651にプログラム設定開始コマンド送信
 		status = PCIGPIBAX.gpwrt(GpAdrsBuf, "PRS")
@@ -335,7 +335,7 @@ ErrExit:
 		End If
 		
 		'横河7651にインターバル設定コマンド送信
-		status = PCIGPIBAX.gpwrt(GpAdrsBuf, srt.Value)
+		status = PCIGPIBAX.gpwrt(GpAdrsBuf, IntervalComd.Value)
 		If status <> 0 Then
 			Msg = "横河7651にｲﾝﾀﾊﾞｰﾙ設定ｴﾗｰ"
 			GoTo ErrExit
@@ -446,7 +446,7 @@ ErrExit:
 	End Function
 	#End Region
 	
-	Private Sub GraphRect1_Paint1(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GraphRect1.Paint
+	Private Sub GraphRect1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles GraphRect1.Paint
         Dim g As Graphics
         g = e.Graphics
 
