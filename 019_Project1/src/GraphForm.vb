@@ -44,14 +44,14 @@ Friend Class GraphForm
 		Dim PrimaryPen As System.Drawing.Pen
 		Dim SecondPen As System.Drawing.Pen
 		Dim i As Integer
-		Dim System_Drawing_Color As System.Drawing.Color
+		Dim GridColor As System.Drawing.Color
 		Dim MyGraphics As Graphics = e.Graphics
 		Dim SolidBrush1 As System.Drawing.SolidBrush
 		SolidBrush1 = New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(100, 200, 200, 195))
 		PrimaryPen = New System.Drawing.Pen(System.Drawing.Color.Black, 2)
-		System_Drawing_Color = System.Drawing.Color.FromArgb(CType(CType(170, Byte), Integer), CType(CType(170, Byte), Integer), CType(CType(170, Byte), Integer))
+		GridColor = System.Drawing.Color.FromArgb(170, 170, 170)
 		
-		SecondPen = New System.Drawing.Pen(System_Drawing_Color, 2)
+		SecondPen = New System.Drawing.Pen(GridColor, 2)
 		
 		'Рисование фона графика
 		rect.X = 0
