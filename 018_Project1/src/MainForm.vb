@@ -61,7 +61,7 @@ quit:
 		' init.
 		GpAdrsBuf = IDE_GPADRS.Text
 		
-		ErCode = PCIGPIBAX.gpinit(MyGpibAdrs, CShort(0), CShort(0)) ' GPIB初期化
+		ErCode = PCIGPIBAX.gpinit(MyGpibAdrs, 0, 0) ' GPIB初期化
 		If ErCode <> 0 Then
 			MsgBox("PCIGPIBAX.gpinit() error: " & Str(ErCode), MsgBoxStyle.OKOnly, "初期化")
 			GoTo Quit
